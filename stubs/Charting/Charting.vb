@@ -1,0 +1,136 @@
+' Stand-in for System.Windows.Forms.DataVisualization.Charting, which is an empty stub under Mono:
+' the members PRIRALOR3 calls, drawn by ZedGraph. A chart has one curve for each series, drawn as a
+' line; dragging a range zooms an axis whose cursor allows a user selection.
+Imports System.Collections.ObjectModel
+Imports ZedGraph
+
+Namespace System.Windows.Forms.DataVisualization.Charting
+
+    Public Class Chart
+        Inherits ZedGraphControl
+        Public ReadOnly ChartAreas As New ChartAreaCollection With {.Chart = Me}
+        Public ReadOnly Series As New SeriesCollection With {.Chart = Me}
+
+        Public Sub New()
+            IsEnableHZoom = False
+            IsEnableVZoom = False
+            GraphPane.Title.IsVisible = False
+            GraphPane.Legend.IsVisible = False
+        End Sub
+
+        ' Under Mono a ZedGraphControl created hidden stays blank when shown, unless its window is
+        ' made anew.
+        Protected Overrides Sub OnVisibleChanged(e As EventArgs)
+            MyBase.OnVisibleChanged(e)
+            If Visible Then RecreateHandle()
+        End Sub
+    End Class
+
+    Public Class ChartAreaCollection
+        Inherits Collection(Of ChartArea)
+        Friend Chart As Chart
+
+        Protected Overrides Sub InsertItem(index As Integer, item As ChartArea)
+            item.CursorX.Zoom = Sub(enabled) Chart.IsEnableHZoom = enabled
+            item.CursorY.Zoom = Sub(enabled) Chart.IsEnableVZoom = enabled
+            item.AxisX.Chart = Chart
+            item.AxisY.Chart = Chart
+            MyBase.InsertItem(index, item)
+        End Sub
+    End Class
+
+    Public Class ChartArea
+        Public ReadOnly CursorX As New Cursor, CursorY As New Cursor
+        Public ReadOnly AxisX As New Axis With {.IsX = True}, AxisY As New Axis
+    End Class
+
+    Public Class Cursor
+        Friend Zoom As Action(Of Boolean)
+        Public Interval As Double
+
+        Public WriteOnly Property IsUserSelectionEnabled As Boolean
+            Set(value As Boolean)
+                Zoom(value)
+            End Set
+        End Property
+    End Class
+
+    Public Class Axis
+        Friend Chart As Chart, IsX As Boolean
+        Public ReadOnly ScaleView As New AxisScaleView With {.Axis = Me}
+
+        Public Function PixelPositionToValue(position As Double) As Double
+            Dim x, y As Double
+            Chart.GraphPane.ReverseTransform(New Drawing.PointF(position, position), x, y)
+            Return If(IsX, x, y)
+        End Function
+    End Class
+
+    Public Class AxisScaleView
+        Friend Axis As Axis
+
+        Public Sub ZoomReset(numberOfViews As Integer)
+            Axis.Chart.ZoomOutAll(Axis.Chart.GraphPane)
+        End Sub
+    End Class
+
+    Public Class SeriesCollection
+        Inherits Collection(Of Series)
+        Friend Chart As Chart
+
+        Default Public Overloads ReadOnly Property Item(name As String) As Series
+            Get
+                Return Me.First(Function(s) s.Name = name)
+            End Get
+        End Property
+
+        Protected Overrides Sub InsertItem(index As Integer, item As Series)
+            item.Points.Chart = Chart
+            Chart.GraphPane.AddCurve(item.Name, item.Points.List, Drawing.Color.Blue, SymbolType.None)
+            MyBase.InsertItem(index, item)
+        End Sub
+    End Class
+
+    Public Class Series
+        Public Name As String
+        Public ReadOnly Points As New DataPointCollection
+    End Class
+
+    Public Class DataPointCollection
+        Friend Chart As Chart
+        Friend ReadOnly List As New PointPairList
+
+        Public Sub AddXY(xValue As Double, yValue As Double)
+            List.Add(xValue, yValue)
+            Redraw()
+        End Sub
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return List.Count
+            End Get
+        End Property
+
+        Default Public ReadOnly Property Item(index As Integer) As DataPoint
+            Get
+                Return New DataPoint With {.XValue = List(index).X, .YValues = {List(index).Y}}
+            End Get
+        End Property
+
+        Public Sub Clear()
+            List.Clear()
+            Redraw()
+        End Sub
+
+        Private Sub Redraw()
+            Chart.AxisChange()
+            Chart.Invalidate()
+        End Sub
+    End Class
+
+    Public Class DataPoint
+        Public XValue As Double
+        Public YValues As Double()
+    End Class
+
+End Namespace
