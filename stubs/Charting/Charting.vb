@@ -1,6 +1,6 @@
 ' Stand-in for System.Windows.Forms.DataVisualization.Charting, which is an empty stub under Mono:
 ' the members PRIRALOR3 calls, drawn by ZedGraph. A chart has one curve for each series, drawn as a
-' line; dragging a range zooms an axis whose cursor allows a user selection.
+' line.
 Imports System.Collections.ObjectModel
 Imports ZedGraph
 
@@ -10,10 +10,12 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Inherits ZedGraphControl
         Public ReadOnly ChartAreas As New ChartAreaCollection With {.Chart = Me}
         Public ReadOnly Series As New SeriesCollection With {.Chart = Me}
+        Private DragFrom As Drawing.Point
 
         Public Sub New()
             IsEnableHZoom = False
             IsEnableVZoom = False
+            IsShowContextMenu = False
             GraphPane.Title.IsVisible = False
             GraphPane.Legend.IsVisible = False
         End Sub
@@ -24,6 +26,31 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             MyBase.OnVisibleChanged(e)
             If Visible Then RecreateHandle()
         End Sub
+
+        ' ZedGraph's own drag zoom draws through gdi32, which Mono lacks, so a drag zooms here: the
+        ' range it spans becomes the view of each axis whose cursor allows a user selection.
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            MyBase.OnMouseDown(e)
+            DragFrom = e.Location
+        End Sub
+
+        Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
+            MyBase.OnMouseUp(e)
+            If Math.Abs(e.X - DragFrom.X) < 3 And Math.Abs(e.Y - DragFrom.Y) < 3 Then Return
+            Dim x1, y1, x2, y2 As Double
+            GraphPane.ReverseTransform(DragFrom, x1, y1)
+            GraphPane.ReverseTransform(e.Location, x2, y2)
+            GraphPane.ZoomStack.Push(GraphPane, ZoomState.StateType.Zoom)
+            If ChartAreas(0).CursorX.IsUserSelectionEnabled Then
+                GraphPane.XAxis.Scale.Min = Math.Min(x1, x2)
+                GraphPane.XAxis.Scale.Max = Math.Max(x1, x2)
+            End If
+            If ChartAreas(0).CursorY.IsUserSelectionEnabled Then
+                GraphPane.YAxis.Scale.Min = Math.Min(y1, y2)
+                GraphPane.YAxis.Scale.Max = Math.Max(y1, y2)
+            End If
+            Invalidate()
+        End Sub
     End Class
 
     Public Class ChartAreaCollection
@@ -31,8 +58,6 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Friend Chart As Chart
 
         Protected Overrides Sub InsertItem(index As Integer, item As ChartArea)
-            item.CursorX.Zoom = Sub(enabled) Chart.IsEnableHZoom = enabled
-            item.CursorY.Zoom = Sub(enabled) Chart.IsEnableVZoom = enabled
             item.AxisX.Chart = Chart
             item.AxisY.Chart = Chart
             MyBase.InsertItem(index, item)
@@ -45,14 +70,8 @@ Namespace System.Windows.Forms.DataVisualization.Charting
     End Class
 
     Public Class Cursor
-        Friend Zoom As Action(Of Boolean)
+        Public IsUserSelectionEnabled As Boolean
         Public Interval As Double
-
-        Public WriteOnly Property IsUserSelectionEnabled As Boolean
-            Set(value As Boolean)
-                Zoom(value)
-            End Set
-        End Property
     End Class
 
     Public Class Axis
