@@ -46,12 +46,29 @@ Module Lab
         Restart()
     End Sub
 
+    ' Closes a dialog that no answer was given for and is still open five seconds on, so that a
+    ' failing test fails rather than waits.
+    Private Guard As Timer, Waiting As Form
+
+    Private Sub CloseForgottenDialog()
+        Dim dialog = OpenDialog()
+        If dialog IsNot Nothing And dialog Is Waiting Then dialog.Close()
+        Waiting = dialog
+    End Sub
+
+    Private Function OpenDialog() As Form
+        Return Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal And f.Visible)
+    End Function
+
     ' Starts the program again with the settings it stored.
     Public Sub Restart()
         If ZENLALIA.My.MyProject.Forms.m_PRIRALOR3 IsNot Nothing Then Main.Sp.Close()
         ZENLALIA.My.MyProject.Forms.PRIRALOR3 = Nothing
         ZENLALIA.My.MyProject.Forms.Setup = Nothing
         ZENLALIA.My.MyProject.Forms.Calibration_Setup = Nothing
+        Guard?.Dispose()
+        Guard = New Timer With {.Interval = 5000, .Enabled = True}
+        AddHandler Guard.Tick, AddressOf CloseForgottenDialog
         Main.Show()
     End Sub
 
@@ -81,7 +98,7 @@ Module Lab
         Dim t As New Timer With {.Interval = 50, .Enabled = True}
         AddHandler t.Tick, Sub()
                                If last IsNot Nothing AndAlso last.Visible Then Return
-                               last = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal And f.Visible)
+                               last = OpenDialog()
                                If last Is Nothing Then Return
                                Dim click = queue.Dequeue().Split({"="c}, 2)
                                If queue.Count = 0 Then t.Dispose()
