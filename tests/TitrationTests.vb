@@ -31,6 +31,7 @@ Public Class TitrationTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Pump.Kill()
+        File.Delete(Port)
     End Sub
 
     ' Lets the titration clock pass the given seconds, then ticks the titration timer.
