@@ -18,8 +18,6 @@ Partial Public Class PRIRALOR3
                 If COOMSS1 = COMM1 Then
                     Equip1.WriteString("ROUT:TERM FRON1", True)  'if otherwise FRON2
                     If Setup.Endo1.Text = "YES" Then
-                        ' Every channel takes its sign from Setup.Endo1, not from a setting of its
-                        ' own.
                         sign = -1
                     Else
                         sign = 1
@@ -74,7 +72,7 @@ Partial Public Class PRIRALOR3
             If Setup.Ch2.Text = "Ch1" Then
                 If COOMSS1 = COMM2 Then
                     Equip1.WriteString("ROUT:TERM FRON1", True)  'if otherwise FRON2
-                    If Setup.Endo1.Text = "YES" Then
+                    If Setup.Endo2.Text = "YES" Then
                         sign = -1
                     Else
                         sign = 1
@@ -83,7 +81,7 @@ Partial Public Class PRIRALOR3
                     Equip1.WriteString("READ?", True)
                     CurrentVal2 = Val(Equip1.ReadString) * 1000000 * sign
                 Else : Equip2.WriteString("ROUT:TERM FRON1", True)  'if otherwise FRON2
-                    If Setup.Endo1.Text = "YES" Then
+                    If Setup.Endo2.Text = "YES" Then
                         sign = -1
                     Else
                         sign = 1
@@ -95,7 +93,7 @@ Partial Public Class PRIRALOR3
             Else
                 If COOMSS1 = COMM2 Then
                     Equip1.WriteString("ROUT:TERM FRON2", True)
-                    If Setup.Endo1.Text = "YES" Then
+                    If Setup.Endo2.Text = "YES" Then
                         sign = -1
                     Else
                         sign = 1
@@ -104,7 +102,7 @@ Partial Public Class PRIRALOR3
                     Equip1.WriteString("READ?", True)
                     CurrentVal2 = Val(Equip1.ReadString) * 1000000 * sign
                 Else : Equip2.WriteString("ROUT:TERM FRON2", True)
-                    If Setup.Endo1.Text = "YES" Then
+                    If Setup.Endo2.Text = "YES" Then
                         sign = -1
                     Else
                         sign = 1
@@ -121,7 +119,7 @@ Partial Public Class PRIRALOR3
             If Setup.Ch3.Text = "Ch1" Then
                 If COOMSS1 = COMM3 Then
                     Equip1.WriteString("ROUT:TERM FRON1", True)  'if otherwise FRON2
-                    If Setup.Endo1.Text = "YES" Then
+                    If Setup.Endo3.Text = "YES" Then
                         sign = -1
                     Else
                         sign = 1
@@ -130,7 +128,7 @@ Partial Public Class PRIRALOR3
                     Equip1.WriteString("READ?", True)
                     CurrentVal3 = Val(Equip1.ReadString) * 1000000 * sign
                 Else : Equip2.WriteString("ROUT:TERM FRON1", True)  'if otherwise FRON2
-                    If Setup.Endo1.Text = "YES" Then
+                    If Setup.Endo3.Text = "YES" Then
                         sign = -1
                     Else
                         sign = 1
@@ -142,7 +140,7 @@ Partial Public Class PRIRALOR3
             Else
                 If COOMSS1 = COMM3 Then
                     Equip1.WriteString("ROUT:TERM FRON2", True)
-                    If Setup.Endo1.Text = "YES" Then
+                    If Setup.Endo3.Text = "YES" Then
                         sign = -1
                     Else
                         sign = 1
@@ -151,7 +149,7 @@ Partial Public Class PRIRALOR3
                     Equip1.WriteString("READ?", True)
                     CurrentVal3 = Val(Equip1.ReadString) * 1000000 * sign
                 Else : Equip2.WriteString("ROUT:TERM FRON2", True)
-                    If Setup.Endo1.Text = "YES" Then
+                    If Setup.Endo3.Text = "YES" Then
                         sign = -1
                     Else
                         sign = 1
@@ -168,7 +166,7 @@ Partial Public Class PRIRALOR3
             If Setup.Ch4.Text = "Ch1" Then
                 If COOMSS1 = COMM4 Then
                     Equip1.WriteString("ROUT:TERM FRON1", True)  'if otherwise FRON2
-                    If Setup.Endo1.Text = "YES" Then
+                    If Setup.Endo4.Text = "YES" Then
                         sign = -1
                     Else
                         sign = 1
@@ -177,7 +175,7 @@ Partial Public Class PRIRALOR3
                     Equip1.WriteString("READ?", True)
                     CurrentVal4 = Val(Equip1.ReadString) * 1000000 * sign
                 Else : Equip2.WriteString("ROUT:TERM FRON1", True)  'if otherwise FRON2
-                    If Setup.Endo1.Text = "YES" Then
+                    If Setup.Endo4.Text = "YES" Then
                         sign = -1
                     Else
                         sign = 1
@@ -189,7 +187,7 @@ Partial Public Class PRIRALOR3
             Else
                 If COOMSS1 = COMM4 Then
                     Equip1.WriteString("ROUT:TERM FRON2", True)
-                    If Setup.Endo1.Text = "YES" Then
+                    If Setup.Endo4.Text = "YES" Then
                         sign = -1
                     Else
                         sign = 1
@@ -198,7 +196,7 @@ Partial Public Class PRIRALOR3
                     Equip1.WriteString("READ?", True)
                     CurrentVal4 = Val(Equip1.ReadString) * 1000000 * sign
                 Else : Equip2.WriteString("ROUT:TERM FRON2", True)
-                    If Setup.Endo1.Text = "YES" Then
+                    If Setup.Endo4.Text = "YES" Then
                         sign = -1
                     Else
                         sign = 1

@@ -26,8 +26,7 @@ Module SaveModule
             ' Channel 1 writes t_seg;V_uV, channels 2 to 4 write t/seg;V/uV.
             file_out.WriteLine("t_seg;V_uV")
             TotalEvents = PRIRALOR3.Chart1.Series("SerieVal").Points.Count
-            ' Starts at 1, so chart point 0 is never written.
-            For Settings.i = 1 To TotalEvents - 1
+            For Settings.i = 0 To TotalEvents - 1
                 TimeA = PRIRALOR3.Chart1.Series("SerieVal").Points(Settings.i).XValue
                 ValueA = PRIRALOR3.Chart1.Series("SerieVal").Points(Settings.i).YValues(0)
                 ' Numbers are joined with &, so they follow the current culture's decimal
@@ -48,7 +47,7 @@ Module SaveModule
 
             file_out.WriteLine("t/seg;V/uV")
             TotalEvents = PRIRALOR3.Chart2.Series("SerieVal").Points.Count
-            For Settings.i = 1 To TotalEvents - 1
+            For Settings.i = 0 To TotalEvents - 1
                 TimeA = PRIRALOR3.Chart2.Series("SerieVal").Points(Settings.i).XValue
                 ValueA = PRIRALOR3.Chart2.Series("SerieVal").Points(Settings.i).YValues(0)
                 file_out.WriteLine(TimeA & ";" & ValueA)
@@ -69,7 +68,7 @@ Module SaveModule
 
             file_out.WriteLine("t/seg;V/uV")
             TotalEvents = PRIRALOR3.Chart3.Series("SerieVal").Points.Count
-            For Settings.i = 1 To TotalEvents - 1
+            For Settings.i = 0 To TotalEvents - 1
                 TimeA = PRIRALOR3.Chart3.Series("SerieVal").Points(Settings.i).XValue
                 ValueA = PRIRALOR3.Chart3.Series("SerieVal").Points(Settings.i).YValues(0)
                 file_out.WriteLine(TimeA & ";" & ValueA)
@@ -88,7 +87,7 @@ Module SaveModule
 
             file_out.WriteLine("t/seg;V/uV")
             TotalEvents = PRIRALOR3.Chart4.Series("SerieVal").Points.Count
-            For Settings.i = 1 To TotalEvents - 1
+            For Settings.i = 0 To TotalEvents - 1
                 TimeA = PRIRALOR3.Chart4.Series("SerieVal").Points(Settings.i).XValue
                 ValueA = PRIRALOR3.Chart4.Series("SerieVal").Points(Settings.i).YValues(0)
                 file_out.WriteLine(TimeA & ";" & ValueA)

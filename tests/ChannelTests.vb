@@ -14,9 +14,7 @@ Public Class ChannelTests
     <Fact>
     Public Sub FileNameOfAnotherChannelIsRefused()
         Start()
-        Dim name = Path.Combine(Folder, "shared.cbc")
-        Answer("Save=" & name)
-        Main.SelectFile2.PerformClick()
+        Dim name = Choose("shared.cbc", Main.SelectFile2)
         Answer("Save=" & name, "OK", "Cancel")
         Main.SelectFile1.PerformClick()
         Assert.Equal("Selected file name already in use!", Said)
@@ -41,14 +39,13 @@ Public Class ChannelTests
     End Sub
 
     <Fact>
-    Public Sub ReadingFollowsTerminalMeterAndSignOfTheSetup()
+    Public Sub EachChannelReadsItsMeterAndTerminalWithItsOwnSign()
         Start()
-        Setup.Ch1.Text = "Ch2"
-        Setup.Endo1.Text = "NO"
-        Settings.COMM1 = 20
-        Record("run1.cbc")
+        Setup.Endo2.Text = "NO"
+        Choose("run2.cbc", Main.SelectFile2)
+        Main.Run2.PerformClick()
         Tick(Main.DataCollectTimer)
-        Assert.Equal(-1.25, Main.Chart1.Series("SerieVal").Points(0).YValues(0))
+        Assert.Equal(-1.25, Main.Chart2.Series("SerieVal").Points(0).YValues(0))
         Assert.Contains("ROUT:TERM FRON2" & vbLf & "READ?", Sent(20))
     End Sub
 
@@ -76,17 +73,28 @@ Public Class ChannelTests
         Dim lines = File.ReadAllLines(name)
         Assert.Equal({"sep=;", "PRIRALOR3_0", "NUM_EVENTS=3", "0:  EXPERIMENT: Flow Cell", "1:  OPEN FILE: '" & name & "'"}, lines.Take(5))
         Assert.StartsWith("2:  RECORD START: ", lines(5))
-        Assert.Equal({"t_seg;V_uV", "5;-3.5", "5;-2.5"}, lines.Skip(6))
+        Assert.Equal({"t_seg;V_uV", "5;-2.5", "5;-3.5", "5;-2.5"}, lines.Skip(6))
         Assert.False(Main.DataCollectTimer.Enabled)
         Assert.True(Main.ConfigToolStripMenuItem.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub RecordingIsSavedEveryTenMinutes()
+        Start()
+        Dim name = Record("run1.cbc")
+        Settings.Start_1 = Now.AddSeconds(-599)
+        Tick(Main.DataCollectTimer)
+        Assert.False(File.Exists(name))
+        Settings.Start_1 = Now.AddSeconds(-600)
+        Tick(Main.DataCollectTimer)
+        Assert.Equal({"t_seg;V_uV", "599;-2.5", "600;-3.5"}, File.ReadAllLines(name).Skip(5))
     End Sub
 
     <Fact>
     Public Sub TimerRunsUntilTheLastChannelStops()
         Start()
         Record("run1.cbc")
-        Answer("Save=" & Path.Combine(Folder, "run2.cbc"))
-        Main.SelectFile2.PerformClick()
+        Choose("run2.cbc", Main.SelectFile2)
         Main.Run2.PerformClick()
         Main.Stop1.PerformClick()
         Assert.True(Main.DataCollectTimer.Enabled)

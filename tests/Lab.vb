@@ -117,11 +117,11 @@ Module Lab
         Return Nothing
     End Function
 
-    ' Chooses channel 1's data file through its Select File button.
-    Public Function Choose(name As String) As String
+    ' Chooses a channel's data file through its Select File button, channel 1's where none is given.
+    Public Function Choose(name As String, Optional selectFile As ToolStripButton = Nothing) As String
         Choose = Path.Combine(Folder, name)
         Answer("Save=" & Choose)
-        Main.SelectFile1.PerformClick()
+        Call If(selectFile, Main.SelectFile1).PerformClick()
     End Function
 
     ' Chooses a data file for channel 1 and starts recording it.

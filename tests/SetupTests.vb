@@ -17,8 +17,7 @@ Public Class SetupTests
         Assert.Equal("Cell B", GetSetting("MyApp", "SETUP", "LABL2"))
         Assert.True(Settings.CALIB_2)
         Assert.Equal(2, Text.RegularExpressions.Regex.Matches(Sent(10), "\*RST").Count)
-        Answer("Save=" & Path.Combine(Folder, "run2.cbc"))
-        Main.SelectFile2.PerformClick()
+        Choose("run2.cbc", Main.SelectFile2)
         Main.Run2.PerformClick()
         Assert.True(Main.RunCalib2.Enabled)
     End Sub
