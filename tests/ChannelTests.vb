@@ -126,7 +126,6 @@ Public Class ChannelTests
             Tick(Main.DataCollectTimer)
         Next
         Dim chart = Main.Chart1, scale = chart.GraphPane.XAxis.Scale
-        Dim full = {scale.Min, scale.Max}
         Dim from = chart.GraphPane.GeneralTransform(15, -3, ZedGraph.CoordType.AxisXYScale)
         Dim x1 = CInt(from.X), x2 = CInt(chart.GraphPane.GeneralTransform(25, -3, ZedGraph.CoordType.AxisXYScale).X), y = CInt(from.Y)
         Raise(chart, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, x1, y, 0))
@@ -135,7 +134,10 @@ Public Class ChannelTests
         Raise(chart, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, x1, y, 0))
         Raise(chart, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, x2, y, 0))
         Assert.Equal({15.0, 25.0}, {Math.Round(scale.Min), Math.Round(scale.Max)})
+        Settings.Start_1 = Now.AddSeconds(-60)
+        Tick(Main.DataCollectTimer)
         Raise(chart, "OnDoubleClick", EventArgs.Empty)
-        Assert.Equal(full, {scale.Min, scale.Max})
+        Dim points = chart.Series("SerieVal").Points
+        Assert.All(Enumerable.Range(0, points.Count), Sub(i) Assert.InRange(points(i).XValue, scale.Min, scale.Max))
     End Sub
 End Class

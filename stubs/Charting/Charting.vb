@@ -90,6 +90,8 @@ Namespace System.Windows.Forms.DataVisualization.Charting
 
         Public Sub ZoomReset(numberOfViews As Integer)
             Axis.Chart.ZoomOutAll(Axis.Chart.GraphPane)
+            Axis.Chart.AxisChange()
+            Axis.Chart.Invalidate()
         End Sub
     End Class
 
