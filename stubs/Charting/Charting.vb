@@ -89,7 +89,7 @@ Namespace System.Windows.Forms.DataVisualization.Charting
         Friend Axis As Axis
 
         Public Sub ZoomReset(numberOfViews As Integer)
-            Axis.Chart.ZoomOutAll(Axis.Chart.GraphPane)
+            Axis.Chart.GraphPane.ZoomStack.PopAll(Axis.Chart.GraphPane)
             Axis.Chart.AxisChange()
             Axis.Chart.Invalidate()
         End Sub
