@@ -134,10 +134,11 @@ Public Class ChannelTests
         Raise(chart, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, x1, y, 0))
         Raise(chart, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, x2, y, 0))
         Assert.Equal({15.0, 25.0}, {Math.Round(scale.Min), Math.Round(scale.Max)})
+        Dim points = chart.Series("SerieVal").Points, yScale = chart.GraphPane.YAxis.Scale
+        Assert.All(Enumerable.Range(0, points.Count), Sub(i) Assert.InRange(points(i).YValues(0), yScale.Min, yScale.Max))
         Settings.Start_1 = Now.AddSeconds(-60)
         Tick(Main.DataCollectTimer)
         Raise(chart, "OnDoubleClick", EventArgs.Empty)
-        Dim points = chart.Series("SerieVal").Points
         Assert.All(Enumerable.Range(0, points.Count), Sub(i) Assert.InRange(points(i).XValue, scale.Min, scale.Max))
     End Sub
 End Class

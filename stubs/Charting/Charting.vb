@@ -41,11 +41,11 @@ Namespace System.Windows.Forms.DataVisualization.Charting
             GraphPane.ReverseTransform(DragFrom, x1, y1)
             GraphPane.ReverseTransform(e.Location, x2, y2)
             GraphPane.ZoomStack.Push(GraphPane, ZoomState.StateType.Zoom)
-            If ChartAreas(0).CursorX.IsUserSelectionEnabled Then
+            If ChartAreas(0).CursorX.IsUserSelectionEnabled And x1 <> x2 Then
                 GraphPane.XAxis.Scale.Min = Math.Min(x1, x2)
                 GraphPane.XAxis.Scale.Max = Math.Max(x1, x2)
             End If
-            If ChartAreas(0).CursorY.IsUserSelectionEnabled Then
+            If ChartAreas(0).CursorY.IsUserSelectionEnabled And y1 <> y2 Then
                 GraphPane.YAxis.Scale.Min = Math.Min(y1, y2)
                 GraphPane.YAxis.Scale.Max = Math.Max(y1, y2)
             End If
