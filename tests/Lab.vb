@@ -7,7 +7,7 @@ Imports System.Reflection
 Module Lab
     Public Folder As String
     Public Said As String
-    Public ReadOnly Root As String = Path.GetFullPath(Path.Combine(AppContext.BaseDirectory, "../../../.."))
+    Public ReadOnly Root As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(Lab).Assembly.Location), "../../../.."))
 
     Public ReadOnly Property Main As ZENLALIA.PRIRALOR3
         Get
