@@ -23,8 +23,7 @@ Module SaveModule
                 file_out.WriteLine(PRIRALOR3.Events_1.Items(Settings.i))
             Next
 
-            ' Channel 1 writes t_seg;V_uV, channels 2 to 4 write t/seg;V/uV.
-            file_out.WriteLine("t_seg;V_uV")
+            file_out.WriteLine("t/seg;V/uV")
             TotalEvents = PRIRALOR3.Chart1.Series("SerieVal").Points.Count
             For Settings.i = 0 To TotalEvents - 1
                 TimeA = PRIRALOR3.Chart1.Series("SerieVal").Points(Settings.i).XValue
@@ -99,6 +98,7 @@ Module SaveModule
 
 10:
 
+        If file_out IsNot Nothing Then file_out.Close()
         Settings.BroadCast_Error(6)
         Exit Sub
     End Sub
@@ -121,13 +121,15 @@ Module SaveModule
         Else
             File = Settings.File4
         End If
-        ' FILEA(0) is everything before the first dot of the whole path.
-        Dim FILEA() As String = Split(File, ".")
+        ' FILEA(0) is the path without the file name's extension.
+        Dim FILEA() As String = {Path.ChangeExtension(File, Nothing)}
 
 
         ' Pads the run number to three digits: data.txt with run 3 gives data.003, with run 12
         ' gives data.012.
-        If Settings.Current_Calib_Number + Settings.OldcalibNumnber > 9 Then
+        If Settings.Current_Calib_Number + Settings.OldcalibNumnber > 99 Then
+            File = FILEA(0) & "." & Settings.Current_Calib_Number + Settings.OldcalibNumnber
+        ElseIf Settings.Current_Calib_Number + Settings.OldcalibNumnber > 9 Then
             File = FILEA(0) & ".0" & Settings.Current_Calib_Number + Settings.OldcalibNumnber
         Else
             File = FILEA(0) & ".00" & Settings.Current_Calib_Number + Settings.OldcalibNumnber
@@ -151,6 +153,7 @@ Module SaveModule
 
 errorsc:
 
+        If file_out IsNot Nothing Then file_out.Close()
         Settings.BroadCast_Error(7)
         Exit Sub
 

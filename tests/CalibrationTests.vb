@@ -87,7 +87,8 @@ Public Class CalibrationTests
     <Fact>
     Public Sub CalibrationFileIsNumberedAfterEarlierRunsOfTheChannel()
         Start()
-        Dim data = Path.Combine(Folder, "data.cbc")
+        Dim data = Path.Combine(Folder, "v1.2", "data.cbc")
+        Directory.CreateDirectory(Path.GetDirectoryName(data))
         Settings.File2 = data
         Settings.CalibrationChannel = 2
         Settings.Current_Calib_Number = 3
@@ -97,7 +98,7 @@ Public Class CalibrationTests
         Settings.VoltCalib(1) = 2
         Settings.CurrCalib(1) = 0.5
         SaveModule.Save_Calib()
-        Assert.Equal("4;1;2;0.5", File.ReadAllLines(Path.Combine(Folder, "data.012"))(3))
+        Assert.Equal("4;1;2;0.5", File.ReadAllLines(Path.Combine(Folder, "v1.2", "data.012"))(3))
     End Sub
 
     <Fact>

@@ -73,7 +73,7 @@ Public Class ChannelTests
         Dim lines = File.ReadAllLines(name)
         Assert.Equal({"sep=;", "PRIRALOR3_0", "NUM_EVENTS=3", "0:  EXPERIMENT: Flow Cell", "1:  OPEN FILE: '" & name & "'"}, lines.Take(5))
         Assert.StartsWith("2:  RECORD START: ", lines(5))
-        Assert.Equal({"t_seg;V_uV", "5;-2.5", "5;-3.5", "5;-2.5"}, lines.Skip(6))
+        Assert.Equal({"t/seg;V/uV", "5;-2.5", "5;-3.5", "5;-2.5"}, lines.Skip(6))
         Assert.False(Main.DataCollectTimer.Enabled)
         Assert.True(Main.ConfigToolStripMenuItem.Enabled)
     End Sub
@@ -87,7 +87,7 @@ Public Class ChannelTests
         Assert.False(File.Exists(name))
         Settings.Start_1 = Now.AddSeconds(-600)
         Tick(Main.DataCollectTimer)
-        Assert.Equal({"t_seg;V_uV", "599;-2.5", "600;-3.5"}, File.ReadAllLines(name).Skip(5))
+        Assert.Equal({"t/seg;V/uV", "599;-2.5", "600;-3.5"}, File.ReadAllLines(name).Skip(5))
     End Sub
 
     <Fact>
