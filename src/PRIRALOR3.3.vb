@@ -92,10 +92,10 @@ Partial Public Class PRIRALOR3
             ' this pass and an earlier pick cannot carry over.
             If SplitFile = "" Then Exit Sub
 
-            File1 = SplitFile
-            If File1 = File2 Or File1 = File3 Or File1 = File4 Then
+            If SplitFile = File2 Or SplitFile = File3 Or SplitFile = File4 Then
                 MsgBox("Selected file name already in use!", MsgBoxStyle.Critical)
             Else
+                File1 = SplitFile
                 Exit Do
             End If
 
@@ -342,10 +342,10 @@ Partial Public Class PRIRALOR3
             If Replace = MsgBoxResult.Cancel Then Exit Sub
             If SplitFile = "" Then Exit Sub
 
-            File2 = SplitFile
-            If File2 = File1 Or File2 = File3 Or File2 = File4 Then
+            If SplitFile = File1 Or SplitFile = File3 Or SplitFile = File4 Then
                 MsgBox("Selected file name already in use!", MsgBoxStyle.Critical)
             Else
+                File2 = SplitFile
                 Exit Do
             End If
         Loop
@@ -563,10 +563,10 @@ Partial Public Class PRIRALOR3
             If Replace = MsgBoxResult.Cancel Then Exit Sub
             If SplitFile = "" Then Exit Sub
 
-            File3 = SplitFile
-            If File3 = File1 Or File3 = File2 Or File3 = File4 Then
+            If SplitFile = File1 Or SplitFile = File2 Or SplitFile = File4 Then
                 MsgBox("Selected file name already in use!", MsgBoxStyle.Critical)
             Else
+                File3 = SplitFile
                 Exit Do
             End If
         Loop
@@ -786,10 +786,10 @@ Partial Public Class PRIRALOR3
             If Replace = MsgBoxResult.Cancel Then Exit Sub
             If SplitFile = "" Then Exit Sub
 
-            File4 = SplitFile
-            If File4 = File1 Or File4 = File2 Or File4 = File3 Then
+            If SplitFile = File1 Or SplitFile = File2 Or SplitFile = File3 Then
                 MsgBox("Selected file name already in use!", MsgBoxStyle.Critical)
             Else
+                File4 = SplitFile
                 Exit Do
             End If
         Loop

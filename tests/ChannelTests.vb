@@ -14,12 +14,18 @@ Public Class ChannelTests
     <Fact>
     Public Sub FileNameOfAnotherChannelIsRefused()
         Start()
+        Dim other = Choose("other.cbc")
         Dim name = Choose("shared.cbc", Main.SelectFile2)
-        Answer("Save=" & name, "OK", "Cancel")
-        Main.SelectFile1.PerformClick()
-        Assert.Equal("Selected file name already in use!", Said)
-        Assert.Equal("", GetSetting("MyApp", "Main", "File1"))
-        Assert.False(Main.Run1.Enabled)
+        For Each selectFile In {Main.SelectFile1, Main.SelectFile3, Main.SelectFile4}
+            Answer("Save=" & name, "OK", "Cancel")
+            selectFile.PerformClick()
+            Assert.Equal("Selected file name already in use!", Said)
+        Next
+        Answer("Save=" & other, "OK", "Cancel")
+        Main.SelectFile2.PerformClick()
+        Assert.Equal({other, name, "c:\", "c:\"}, {Settings.File1, Settings.File2, Settings.File3, Settings.File4})
+        Assert.Equal("", GetSetting("MyApp", "Main", "File3"))
+        Assert.False(Main.Run3.Enabled)
     End Sub
 
     <Fact>
