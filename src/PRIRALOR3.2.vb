@@ -135,8 +135,8 @@ Partial Public Class PRIRALOR3
                Settings.CALIB_2 = GetSetting("MyApp", "SETUP", "CALIB2", "false")
                Settings.CALIB_3 = GetSetting("MyApp", "SETUP", "CALIB3", "true")
                Settings.CALIB_4 = GetSetting("MyApp", "SETUP", "CALIB4", "false")
-               Settings.DC_COM = Int(GetSetting("MyApp", "SETUP", "DCCOM", "9"))
-               Settings.MULTI_COM = Int(GetSetting("MyApp", "SETUP", "MULTICOM", "6"))
+               Settings.DC_COM = Int(GetSetting("MyApp", "SETUP", "DCCOM", "6"))
+               Settings.MULTI_COM = Int(GetSetting("MyApp", "SETUP", "MULTICOM", "7"))
 
           End With
 

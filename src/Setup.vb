@@ -3,9 +3,16 @@ Public Class Setup
         ''' <summary>
         ''' Each value is written to the registry and copied to its global. Int throws on
         ''' non-numeric text, and a Ch or Endo box with no item selected has a null SelectedItem.
-        ''' Either case stops the remaining saves.
+        ''' Both are checked first, so either case saves nothing.
         ''' </summary>
         Private Sub Done_Click(sender As Object, e As EventArgs) Handles Done.Click
+        Try
+            Dim Numbers = {CShort(Int(ComboBox1.Text)), CShort(Int(COM1.Text)), CShort(Int(COM2.Text)), CShort(Int(COM3.Text)), CShort(Int(COM4.Text))}
+            Dim Items = {Ch1, Ch2, Ch3, Ch4, Endo1, Endo2, Endo3, Endo4}.Select(Function(Box) Box.SelectedItem.ToString).ToArray
+        Catch
+            MsgBox("COM values must be numbers, and Channel and Endothermic values chosen from their lists!", MsgBoxStyle.Critical)
+            Exit Sub
+        End Try
         SaveSetting("MyApp", "SETUP", "ComboBox1", ComboBox1.Text)
         NumMultimeters = Int(ComboBox1.Text)
         SaveSetting("MyApp", "SETUP", "COMMS1", COMMS1.Value)
@@ -106,13 +113,13 @@ Public Class Setup
 
     ''' <summary>
     ''' Discards edits by reloading the last saved values, with the given defaults when none exist.
-    ''' The globals are left unchanged.
+    ''' The globals are left unchanged, but for Trit_Mem, which follows the reloaded TRIT box.
     ''' </summary>
     Private Sub Cancel_Click(sender As Object, e As EventArgs) Handles Cancel.Click
 
         ' Update_COMMS runs on these changes and rewrites COM1 to COM4, so those boxes are
         ' restored only after ComboBox1, COMMS1 and COMMS2.
-        ComboBox1.Text = Int(GetSetting("MyApp", "SETUP", "ComboBox1", "1"))
+        ComboBox1.Text = Int(GetSetting("MyApp", "SETUP", "ComboBox1", "2"))
         COMMS1.Value = Int(GetSetting("MyApp", "SETUP", "COMMS1", "10"))
         COMMS2.Value = Int(GetSetting("MyApp", "SETUP", "COMMS2", "20"))
 
@@ -142,8 +149,16 @@ Public Class Setup
         Calib3.Checked = GetSetting("MyApp", "SETUP", "CALIB3", "true")
         Calib4.Checked = GetSetting("MyApp", "SETUP", "CALIB4", "false")
 
-        DCCOM.Value = Int(GetSetting("MyApp", "SETUP", "DCCOM", "9"))
-        MULTCOM.Value = Int(GetSetting("MyApp", "SETUP", "MULTICOM", "6"))
+        ' After ComboBox1, whose change re-checks channels 3 and 4. Reloading CheckTRIT also puts
+        ' Trit_Mem back through CheckTRIT_CheckedChanged.
+        UseChn1.Checked = GetSetting("MyApp", "SETUP", "Chn1_Use", "true")
+        UseChn2.Checked = GetSetting("MyApp", "SETUP", "Chn2_Use", "true")
+        UseChn3.Checked = GetSetting("MyApp", "SETUP", "Chn3_Use", "true")
+        UseChn4.Checked = GetSetting("MyApp", "SETUP", "Chn4_Use", "true")
+        CheckTRIT.Checked = GetSetting("MyApp", "SETUP", "TRIT", "False")
+
+        DCCOM.Value = Int(GetSetting("MyApp", "SETUP", "DCCOM", "6"))
+        MULTCOM.Value = Int(GetSetting("MyApp", "SETUP", "MULTICOM", "7"))
 
         TABs_Control ' this disables or enables tabs depending on which channels are used
         Settings_Calib() ' updates the electrical calibration

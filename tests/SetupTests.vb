@@ -6,6 +6,12 @@ Public Class SetupTests
         Start()
         Main.ConfigToolStripMenuItem.PerformClick()
         Assert.True(Setup.Visible)
+        Setup.COM1.Text = "x"
+        Answer("OK")
+        Setup.Done.PerformClick()
+        Assert.True(Setup.Visible)
+        Assert.Equal("", GetSetting("MyApp", "SETUP", "ComboBox1"))
+        Setup.COM1.Text = "10"
         Setup.ChLabel2.Text = "Cell B"
         Setup.Calib2.Checked = True
         Setup.UseChn4.Checked = False
@@ -26,13 +32,22 @@ Public Class SetupTests
     Public Sub CancelReloadsTheStoredSetup()
         Start()
         Main.ConfigToolStripMenuItem.PerformClick()
+        Setup.Cancel.PerformClick()
+        Assert.Equal({"2", "6", "7", "6", "7"}, {Setup.ComboBox1.Text, Setup.DCCOM.Text, Setup.MULTCOM.Text, CStr(Settings.DC_COM), CStr(Settings.MULTI_COM)})
+        Main.ConfigToolStripMenuItem.PerformClick()
         Setup.ChLabel1.Text = "Cell A"
+        Setup.UseChn4.Checked = False
         Setup.Done.PerformClick()
         Main.ConfigToolStripMenuItem.PerformClick()
         Setup.ChLabel1.Text = "Cell X"
+        Setup.UseChn2.Checked = False
+        Setup.CheckTRIT.Checked = True
+        Setup.ComboBox1.Text = "1"
         Setup.Cancel.PerformClick()
         Assert.False(Setup.Visible)
         Assert.Equal("Cell A", Setup.ChLabel1.Text)
         Assert.Equal("Cell A", Main.TabControl.TabPages(0).Text)
+        Assert.Equal({True, True, True, False, False}, {Setup.UseChn1.Checked, Setup.UseChn2.Checked, Setup.UseChn3.Checked, Setup.UseChn4.Checked, Setup.CheckTRIT.Checked})
+        Assert.False(Settings.Trit_Mem)
     End Sub
 End Class
