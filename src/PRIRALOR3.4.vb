@@ -252,10 +252,16 @@ SomethingWentWrong:
         ' Any click that does not start a titration, including one while data collection is off,
         ' takes the stop path.
         If RunningTrit = False And DataCollectTimer.Enabled = True Then 'Start titration
+            ' Int truncates the text, so "10.7" becomes 10. Both boxes are checked before anything
+            ' is saved, so non-numeric text starts nothing.
+            Try
+                Dim Values = {CInt(Int(Trit_Interval.Text)), CInt(Int(NumAdd.Text))}
+            Catch
+                MsgBox("Titration interval and additions must be numbers!", MsgBoxStyle.Critical)
+                Exit Sub
+            End Try
             'Save configuration
             SaveSetting("MyApp", "TIT", "TitInt", CStr(Int(Trit_Interval.Text)))
-            ' Int truncates the text, so "10.7" becomes 10, and non-numeric text raises an
-            ' exception.
             TitInt = CInt(Int(Trit_Interval.Text))
             Trit_Interval.Enabled = False
 
@@ -373,7 +379,7 @@ SomethingWentWrong:
             ' but not retried.
             Adds = Adds - 1
 
-            If Adds = 0 Then
+            If Adds <= 0 Then
                 Trit_Interval.Enabled = True
                 NumAdd.Enabled = True
                 TimerTit.Enabled = False

@@ -61,6 +61,11 @@ Public Class TitrationTests
         Assert.EndsWith("s: ADDITION NOT CONFIRMED. Nº1", Main.Events_1.Items(3))
         Main.RunTrit.PerformClick()
         Assert.False(Main.TimerTit.Enabled)
+        Main.NumAdd.Text = "many"
+        Answer("OK")
+        Main.RunTrit.PerformClick()
+        Assert.Equal("Titration interval and additions must be numbers!", Said)
+        Assert.False(Main.TimerTit.Enabled)
     End Sub
 
     <Fact>
