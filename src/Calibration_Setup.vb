@@ -2,9 +2,14 @@ Public Class Calibration_Setup
 
     Private Sub Start_Click(sender As Object, e As EventArgs) Handles Start.Click
 
-        ' Int reads the text and drops any fraction; non-numeric text throws. Each field is saved
-        ' before the next is read, so a failure partway leaves earlier fields saved. CShort
-        ' overflows above 32767.
+        ' Int reads the text and drops any fraction. Every field is checked before any is saved, so
+        ' text that is not a number, or a value that a Short cannot hold (above 32767), saves none.
+        Try
+            Dim Values = {TextBox1, TextBox6, TextBox2, TextBox3, TextBox4, TextBox5}.Select(Function(Box) CShort(Int(Box.Text))).ToArray
+        Catch
+            MsgBox("Calibration values must be numbers up to 32767!", MsgBoxStyle.Critical)
+            Exit Sub
+        End Try
         SaveSetting("MyApp", "CALIB", "NUMBER_CAL", Int(TextBox1.Text))
         Settings.NumCal = CShort(Int(TextBox1.Text))
 

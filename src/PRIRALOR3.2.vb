@@ -448,9 +448,15 @@ Partial Public Class PRIRALOR3
           Event_1.Enabled = False
           Settings.Flag_1 = False
           Save_Data(1)
+          ''''''''' ADD a security in case calibration is running.
+          If Settings.CalibRun = True And Settings.CalibrationChannel = 1 Then
+               Calib_Timer.Enabled = False
+               Settings.CalibRun = False
+               StopCalib()
+               Call Settings.Settings_Calib()
+          End If
           ' The timer and the config menu stay active while any other channel records. The rest of
-          ' this sub, including the calibration check below, runs only when channel 1 was the last
-          ' channel recording.
+          ' this sub runs only when channel 1 was the last channel recording.
           If Settings.Flag_2 Then
                Exit Sub
 
@@ -470,14 +476,6 @@ Partial Public Class PRIRALOR3
           Settings.OldcalibNumnber = 0  '''start over
           Erros_Broad.Text = ""
 
-
-          ''''''''' ADD a security in case calibration is running.
-          If Settings.CalibRun = True And Settings.CalibrationChannel = 1 Then
-               Calib_Timer.Enabled = False
-               Settings.CalibRun = False
-               StopCalib()
-               Call Settings.Settings_Calib()
-          End If
      End Sub
 
      Private Sub Appen_1_Click(sender As Object, e As EventArgs) Handles Appen_1.Click

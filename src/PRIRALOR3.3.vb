@@ -229,11 +229,19 @@ Partial Public Class PRIRALOR3
         ' Save data
         Save_Data(2)
 
+        ' Stop automatiq calibration for this Channel
+        If CalibRun = True And CalibrationChannel = 2 Then
+            Calib_Timer.Enabled = False
+            CalibRun = False
+            StopCalib()
+            ' Reinitialized the list of number of data acquisition before start the next calibration
+            Settings_Calib()
+        End If
+
         ' Update Timer/Flag_x only at the end of the channels Stop
         If Flag_1 = True Then Exit Sub
         ' DataCollectTimer and the configuration menu are shared by all channels, so everything
-        ' after these checks runs only when the last recording channel stops. That includes ending
-        ' a calibration on channel 2, which keeps running while another channel still records.
+        ' after these checks runs only when the last recording channel stops.
         If Flag_3 = True Then Exit Sub
         If Flag_4 = True Then Exit Sub
 
@@ -248,15 +256,6 @@ Partial Public Class PRIRALOR3
         OldcalibNumnber = 0
         ' Initialised the number of channels where Calibration error
         Erros_Broad.Text = ""
-
-        ' Stop automatiq calibration for this Channel
-        If CalibRun = True And CalibrationChannel = 2 Then
-            Calib_Timer.Enabled = False
-            CalibRun = False
-            StopCalib()
-            ' Reinitialized the list of number of data acquisition before start the next calibration
-            Settings_Calib()
-        End If
 
     End Sub
 
@@ -458,10 +457,18 @@ Partial Public Class PRIRALOR3
         ' Save data
         Save_Data(3)
 
+        ' Stop automatiq calibration for this Channel
+        If CalibRun = True And CalibrationChannel = 3 Then
+            Calib_Timer.Enabled = False
+            CalibRun = False
+            StopCalib()
+            ' Reinitialized the list of number of data acquisition before start the next calibration
+            Settings_Calib()
+        End If
+
         ' Update Timer/Flag_x only at the end of the channels Stop
         If Flag_1 = True Then Exit Sub
-        ' The shared steps below run only when no other channel is still recording. A calibration
-        ' on channel 3 is therefore stopped here only if it was the last active channel.
+        ' The shared steps below run only when no other channel is still recording.
         If Flag_2 = True Then Exit Sub
         If Flag_4 = True Then Exit Sub
 
@@ -476,15 +483,6 @@ Partial Public Class PRIRALOR3
         OldcalibNumnber = 0
         ' Initialised the number of channels where Calibration error
         Erros_Broad.Text = ""
-
-        ' Stop automatiq calibration for this Channel
-        If CalibRun = True And CalibrationChannel = 3 Then
-            Calib_Timer.Enabled = False
-            CalibRun = False
-            StopCalib()
-            ' Reinitialized the list of number of data acquisition before start the next calibration
-            Settings_Calib()
-        End If
     End Sub
 
     ''' <summary>
@@ -681,10 +679,18 @@ Partial Public Class PRIRALOR3
         ' Save data
         Save_Data(4)
 
+        ' Stop automatiq calibration for this Channel
+        If CalibRun = True And CalibrationChannel = 4 Then
+            Calib_Timer.Enabled = False
+            CalibRun = False
+            StopCalib()
+            ' Reinitialized the list of number of data acquisition before start the next calibration
+            Settings_Calib()
+        End If
+
         ' Update Timer/Flag_x only at the end of the channels Stop
         If Flag_1 = True Then Exit Sub
-        ' The shared steps below run only when no other channel is still recording. A calibration
-        ' on channel 4 is therefore stopped here only if it was the last active channel.
+        ' The shared steps below run only when no other channel is still recording.
         If Flag_2 = True Then Exit Sub
         If Flag_3 = True Then Exit Sub
 
@@ -699,15 +705,6 @@ Partial Public Class PRIRALOR3
         OldcalibNumnber = 0
         ' Initialised the number of channels where Calibration error
         Erros_Broad.Text = ""
-
-        ' Stop automatiq calibration for this Channel
-        If CalibRun = True And CalibrationChannel = 4 Then
-            Calib_Timer.Enabled = False
-            CalibRun = False
-            StopCalib()
-            ' Reinitialized the list of number of data acquisition before start the next calibration
-            Settings_Calib()
-        End If
     End Sub
 
     ''' <summary>

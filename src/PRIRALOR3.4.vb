@@ -96,13 +96,13 @@ Partial Public Class PRIRALOR3
         'Schedule Option 2 - Main for the calibration 
         If Calib_State = 2 Then 'CALIBRATION RUNNING
 
-            ' PointCal is incremented before storing, so samples fill the arrays from index 1.
-            PointCal = PointCal + 1
+            ' Both readings go to the next slot, and PointCal advances only once they have arrived,
+            ' so samples fill the arrays from index 1 and a failed read leaves no half-filled slot.
             potencial.WriteString("READ?") 'Read the Voltage
 
             ' Val returns 0 for text that does not start with a number, so a bad reply is stored
             ' as 0 rather than raising.
-            VoltCalib(PointCal) = Val(potencial.ReadString)
+            VoltCalib(PointCal + 1) = Val(potencial.ReadString)
 
             Curr_Calib = Now
 
@@ -112,7 +112,8 @@ Partial Public Class PRIRALOR3
                 Power.WriteString("MEASure:CURRENT?") 'Measures the current
             End If
 
-            CurrCalib(PointCal) = Val(Power.ReadString)
+            CurrCalib(PointCal + 1) = Val(Power.ReadString)
+            PointCal = PointCal + 1
             ' DateDiff("s") gives whole seconds, which is why repeated times can occur.
             TimeCalib(PointCal) = DateDiff("s", Start_Calib, Curr_Calib)
 

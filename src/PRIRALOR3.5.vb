@@ -253,8 +253,8 @@ Partial Public Class PRIRALOR3
         End If
     End Sub
     Sub StopCalib()
-        ' The label below is empty, so any failure ends the sub silently. If OUTPUT OFF fails, the
-        ' timer stays enabled, CalibRun stays True and the icons are not reset.
+        ' A failure is reported as error 4 and the next step runs, so the calibration still stops
+        ' when OUTPUT OFF fails.
         On Error GoTo 10
         ' The supply output is switched off before the timer is stopped and the icons are reset,
         ' so the output is cut even if a later step fails.
@@ -282,7 +282,10 @@ Partial Public Class PRIRALOR3
         ' The current calibration number is stored before Settings_Calib runs.
         OldcalibNumnber = Current_Calib_Number
         Settings_Calib()
+        Exit Sub
 10:
+        BroadCast_Error(4)
+        Resume Next
     End Sub
 
     Private Sub CloseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseToolStripMenuItem.Click

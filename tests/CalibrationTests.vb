@@ -60,6 +60,55 @@ Public Class CalibrationTests
         Assert.EndsWith("OUTPUT OFF" & vbLf, Sent(6))
         Assert.False(Main.Calib_Timer.Enabled)
         Assert.False(Settings.CalibRun)
+        ' A supply that no longer answers: the calibration still stops, and says so.
+        Main.RunCalib1.PerformClick()
+        Calibration.Start.PerformClick()
+        GetType(PRIRALOR3).GetField("Power", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Main).IO.Close()
+        Main.RunCalib1.PerformClick()
+        Assert.StartsWith("ERROR 04", Main.Erros_Broad.Text)
+        Assert.False(Main.Calib_Timer.Enabled)
+        Assert.False(Settings.CalibRun)
+    End Sub
+
+    <Fact>
+    Public Sub StoppingTheChannelStopsItsCalibrationWhileAnotherRecords()
+        Start()
+        Prepare()
+        Calibration.Start.PerformClick()
+        Choose("run2.cbc", Main.SelectFile2)
+        Main.Run2.PerformClick()
+        Main.Stop1.PerformClick()
+        Assert.EndsWith("OUTPUT OFF" & vbLf, Sent(6))
+        Assert.False(Main.Calib_Timer.Enabled)
+        Assert.False(Settings.CalibRun)
+    End Sub
+
+    <Fact>
+    Public Sub FailedReadingIsTakenAgainInTheSameSlot()
+        Start()
+        Dim name = Prepare()
+        Settings.TimeCalib(1) = 9 ' left from an earlier calibration
+        Instrument(7, "*IDN?=Maker,34401A,0,1")
+        Calibration.Start.PerformClick()
+        Second()
+        Assert.StartsWith("ERROR 04", Main.Erros_Broad.Text)
+        Instrument(7, "READ?=1.0")
+        Main.Init_Calib()
+        Second()
+        Assert.Equal({"t/seg;P/W;V/V;I/A", "1;0.01;1;0.01"}, File.ReadAllLines(Path.ChangeExtension(name, ".001")).Skip(2))
+    End Sub
+
+    <Fact>
+    Public Sub StartWithAValueThatIsNotANumberSavesNone()
+        Start()
+        Prepare()
+        Calibration.TextBox1.Text = "2"
+        Calibration.TextBox4.Text = "five"
+        Answer("OK")
+        Calibration.Start.PerformClick()
+        Assert.Equal("Calibration values must be numbers up to 32767!", Said)
+        Assert.Equal("", GetSetting("MyApp", "CALIB", "NUMBER_CAL"))
+        Assert.False(Main.Calib_Timer.Enabled)
     End Sub
 
     <Fact>
