@@ -24,7 +24,7 @@ Partial Class PRIRALOR3
     Friend WithEvents Appen_4 As System.Windows.Forms.Button
     Friend WithEvents Events_4 As System.Windows.Forms.ListBox
     Friend WithEvents Chart4 As System.Windows.Forms.DataVisualization.Charting.Chart
-    Friend WithEvents yuuuu As System.Windows.Forms.ToolStrip
+    Friend WithEvents Tool4 As System.Windows.Forms.ToolStrip
     Friend WithEvents SelectFile4 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents Run4 As System.Windows.Forms.ToolStripButton

@@ -106,7 +106,7 @@ Partial Class PRIRALOR3
         Me.Events_3 = New System.Windows.Forms.ListBox()
         Me.Chart3 = New System.Windows.Forms.DataVisualization.Charting.Chart()
         Me.TAM_4 = New System.Windows.Forms.TabPage()
-        Me.yuuuu = New System.Windows.Forms.ToolStrip()
+        Me.Tool4 = New System.Windows.Forms.ToolStrip()
         Me.SelectFile4 = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator16 = New System.Windows.Forms.ToolStripSeparator()
         Me.Run4 = New System.Windows.Forms.ToolStripButton()
@@ -155,7 +155,7 @@ Partial Class PRIRALOR3
         Me.TAM_2.SuspendLayout()
         Me.Tool3.SuspendLayout()
         Me.TAM_4.SuspendLayout()
-        Me.yuuuu.SuspendLayout()
+        Me.Tool4.SuspendLayout()
         Me.StatusStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -536,11 +536,11 @@ Partial Class PRIRALOR3
         Me.TAM_4.Controls.Add(Me.Appen_4)
         Me.TAM_4.Controls.Add(Me.Event_4)
         Me.TAM_4.Controls.Add(Me.Label4)
-        Me.TAM_4.Controls.Add(Me.yuuuu)
+        Me.TAM_4.Controls.Add(Me.Tool4)
         '
-        'yuuuu
+        'Tool4
         '
-        Me.yuuuu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SelectFile4, Me.ToolStripSeparator16, Me.Run4, Me.Stop4, Me.ToolStripSeparator17, Me.ToolStripLabel18, Me.RunCalib4, Me.ToolStripSeparator18, Me.ToolStripLabel20, Me.Time4_text, Me.ToolStripLabel21, Me.HeatFlow_4, Me.ToolStripSeparator19, Me.ToolStripLabel22, Me.Trit_Opt4})
+        Me.Tool4.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SelectFile4, Me.ToolStripSeparator16, Me.Run4, Me.Stop4, Me.ToolStripSeparator17, Me.ToolStripLabel18, Me.RunCalib4, Me.ToolStripSeparator18, Me.ToolStripLabel20, Me.Time4_text, Me.ToolStripLabel21, Me.HeatFlow_4, Me.ToolStripSeparator19, Me.ToolStripLabel22, Me.Trit_Opt4})
         '
         'SelectFile4
         '
@@ -706,8 +706,8 @@ Partial Class PRIRALOR3
         Me.Tool3.PerformLayout()
         Me.TAM_4.ResumeLayout(False)
         Me.TAM_4.PerformLayout()
-        Me.yuuuu.ResumeLayout(False)
-        Me.yuuuu.PerformLayout()
+        Me.Tool4.ResumeLayout(False)
+        Me.Tool4.PerformLayout()
         Me.StatusStrip1.ResumeLayout(False)
         Me.StatusStrip1.PerformLayout()
         Me.ResumeLayout(False)
