@@ -434,8 +434,8 @@ SomethingWentWrong:
 
         'GPIB definition
         Dim ResourceStr As String
-        ' With COOMSS1 = 22 the resource is "GPIB0::22::INSTR".
-        ResourceStr = "GPIB0::" + CStr(Int(COOMSS1)) + "::INSTR"
+        ' With COMMS_1 = 22 the resource is "GPIB0::22::INSTR".
+        ResourceStr = "GPIB0::" + CStr(COMMS_1) + "::INSTR"
         ' The open waits up to 2000 ms, and the I/O timeout of 2000 ms then applies to each read
         ' and write.
         Equip1.IO = ioMgr.Open(ResourceStr, Ivi.Visa.Interop.AccessMode.NO_LOCK, 2000, "")
@@ -450,7 +450,7 @@ SomethingWentWrong:
 
         If NumMultimeters = 2 Then
             Dim ResourceStr1 As String
-            ResourceStr1 = "GPIB0::" + CStr(Int(COOMSS2)) + "::INSTR"
+            ResourceStr1 = "GPIB0::" + CStr(COMMS_2) + "::INSTR"
             Equip2.IO = ioMgr.Open(ResourceStr1, Ivi.Visa.Interop.AccessMode.NO_LOCK, 2000, "")
             Equip2.IO.Timeout = 2000
             Equip2.IO.Clear()

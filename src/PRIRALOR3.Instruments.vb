@@ -13,9 +13,9 @@ Partial Public Class PRIRALOR3
         On Error GoTo 10
         If Flag_1 = True Then
             ' "Ch1" routes this channel to front terminal 1, and any other text routes it to
-            ' FRON2. COOMSS1 then picks Equip1 or Equip2.
+            ' FRON2. COMMS_1 then picks Equip1 or Equip2.
             If Setup.Ch1.Text = "Ch1" Then
-                If COOMSS1 = COMM1 Then
+                If COMMS_1 = COMM1 Then
                     Equip1.WriteString("ROUT:TERM FRON1", True)  'if otherwise FRON2
                     If Setup.Endo1.Text = "YES" Then
                         sign = -1
@@ -42,7 +42,7 @@ Partial Public Class PRIRALOR3
                     CurrentVal1 = Val(Equip2.ReadString) * 1000000 * sign
                 End If
             Else
-                If COOMSS1 = COMM1 Then
+                If COMMS_1 = COMM1 Then
                     Equip1.WriteString("ROUT:TERM FRON2", True)
                     If Setup.Endo1.Text = "YES" Then
                         sign = -1
@@ -70,7 +70,7 @@ Partial Public Class PRIRALOR3
         Time1 = DateDiff("s", Start_1, Curr_Exp)
         If Flag_2 = True Then
             If Setup.Ch2.Text = "Ch1" Then
-                If COOMSS1 = COMM2 Then
+                If COMMS_1 = COMM2 Then
                     Equip1.WriteString("ROUT:TERM FRON1", True)  'if otherwise FRON2
                     If Setup.Endo2.Text = "YES" Then
                         sign = -1
@@ -91,7 +91,7 @@ Partial Public Class PRIRALOR3
                     CurrentVal2 = Val(Equip2.ReadString) * 1000000 * sign
                 End If
             Else
-                If COOMSS1 = COMM2 Then
+                If COMMS_1 = COMM2 Then
                     Equip1.WriteString("ROUT:TERM FRON2", True)
                     If Setup.Endo2.Text = "YES" Then
                         sign = -1
@@ -117,7 +117,7 @@ Partial Public Class PRIRALOR3
         Time2 = DateDiff("s", Start_2, Curr_Exp)
         If Flag_3 = True Then
             If Setup.Ch3.Text = "Ch1" Then
-                If COOMSS1 = COMM3 Then
+                If COMMS_1 = COMM3 Then
                     Equip1.WriteString("ROUT:TERM FRON1", True)  'if otherwise FRON2
                     If Setup.Endo3.Text = "YES" Then
                         sign = -1
@@ -138,7 +138,7 @@ Partial Public Class PRIRALOR3
                     CurrentVal3 = Val(Equip2.ReadString) * 1000000 * sign
                 End If
             Else
-                If COOMSS1 = COMM3 Then
+                If COMMS_1 = COMM3 Then
                     Equip1.WriteString("ROUT:TERM FRON2", True)
                     If Setup.Endo3.Text = "YES" Then
                         sign = -1
@@ -164,7 +164,7 @@ Partial Public Class PRIRALOR3
         Time3 = DateDiff("s", Start_3, Curr_Exp)
         If Flag_4 = True Then
             If Setup.Ch4.Text = "Ch1" Then
-                If COOMSS1 = COMM4 Then
+                If COMMS_1 = COMM4 Then
                     Equip1.WriteString("ROUT:TERM FRON1", True)  'if otherwise FRON2
                     If Setup.Endo4.Text = "YES" Then
                         sign = -1
@@ -185,7 +185,7 @@ Partial Public Class PRIRALOR3
                     CurrentVal4 = Val(Equip2.ReadString) * 1000000 * sign
                 End If
             Else
-                If COOMSS1 = COMM4 Then
+                If COMMS_1 = COMM4 Then
                     Equip1.WriteString("ROUT:TERM FRON2", True)
                     If Setup.Endo4.Text = "YES" Then
                         sign = -1

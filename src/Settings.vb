@@ -129,8 +129,8 @@ Module Settings
     Public Running As Boolean
 
     Public NumMultimeters As Short
-    Public COOMSS1 As Short
-    Public COOMSS2 As Short
+    Public COMMS_1 As Short
+    Public COMMS_2 As Short
     Public APPARATUS As Short
 
 

@@ -16,9 +16,9 @@ Public Class Setup
         SaveSetting("MyApp", "SETUP", "ComboBox1", ComboBox1.Text)
         NumMultimeters = Int(ComboBox1.Text)
         SaveSetting("MyApp", "SETUP", "COMMS1", COMMS1.Value)
-        COOMSS1 = Int(COMMS1.Value)
+        COMMS_1 = Int(COMMS1.Value)
         SaveSetting("MyApp", "SETUP", "COMMS2", COMMS2.Value)
-        COOMSS2 = Int(COMMS2.Value)
+        COMMS_2 = Int(COMMS2.Value)
 
         SaveSetting("MyApp", "SETUP", "COM1", COM1.Text)
         COMM1 = Int(COM1.Text)
