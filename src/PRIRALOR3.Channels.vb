@@ -104,11 +104,11 @@ Partial Public Class PRIRALOR3
         ' Update app settings file
         SaveSetting("MyApp", "Main", "File1", File1)
 
-        ' OldcalibNumnber is a single counter that belongs to the calibration channel. It is reset
+        ' OldCalibNumber is a single counter that belongs to the calibration channel. It is reset
         ' only when that channel's file changes.
         If CalibrationChannel = 1 Then
             ' Reset the number of data points persaving for the Datafile 1 
-            OldcalibNumnber = 0
+            OldCalibNumber = 0
         End If
 
         ' Allow to run ?
@@ -135,7 +135,7 @@ Partial Public Class PRIRALOR3
             ' The counter belongs to the previous calibration channel, so it is cleared when
             ' another channel takes over. Choosing the same channel again keeps it.
             If CalibrationChannel <> 1 Then
-                OldcalibNumnber = 0
+                OldCalibNumber = 0
             End If
             CalibrationChannel = 1
 
@@ -253,7 +253,7 @@ Partial Public Class PRIRALOR3
         ' Resume state of the gree Light
         StatusLabel.Image = My.Resources.OK
         ' Initialised the number of data poits saving in the files of data
-        OldcalibNumnber = 0
+        OldCalibNumber = 0
         ' Initialised the number of channels where Calibration error
         Erros_Broad.Text = ""
 
@@ -353,7 +353,7 @@ Partial Public Class PRIRALOR3
         SaveSetting("MyApp", "Main", "File2", File2)
         ' Reset the number of data points persaving for the Datafile 2 
         If CalibrationChannel = 2 Then
-            OldcalibNumnber = 0
+            OldCalibNumber = 0
         End If
         ' Allow to run ?
         Run2.Enabled = True
@@ -373,7 +373,7 @@ Partial Public Class PRIRALOR3
     Private Sub RunCalib2_Click(sender As Object, e As EventArgs) Handles RunCalib2.Click
 
         If CalibRun = False Then
-            If CalibrationChannel <> 2 Then OldcalibNumnber = 0
+            If CalibrationChannel <> 2 Then OldCalibNumber = 0
             CalibrationChannel = 2
             Calibration_Setup.Show()
             RunCalib2.Enabled = False
@@ -480,7 +480,7 @@ Partial Public Class PRIRALOR3
         ' ResumeState of the gree Light
         StatusLabel.Image = My.Resources.OK
         ' Initialised the number of data poits saving in the files of data
-        OldcalibNumnber = 0
+        OldCalibNumber = 0
         ' Initialised the number of channels where Calibration error
         Erros_Broad.Text = ""
     End Sub
@@ -573,7 +573,7 @@ Partial Public Class PRIRALOR3
         SaveSetting("MyApp", "Main", "File3", File3)
         ' Reset the number of data points persaving for the Datafile 3 
         If CalibrationChannel = 3 Then
-            OldcalibNumnber = 0
+            OldCalibNumber = 0
         End If
 
         ' Allow to run ?
@@ -594,7 +594,7 @@ Partial Public Class PRIRALOR3
     Private Sub RunCalib3_Click(sender As Object, e As EventArgs) Handles RunCalib3.Click
 
         If CalibRun = False Then
-            If CalibrationChannel <> 3 Then OldcalibNumnber = 0
+            If CalibrationChannel <> 3 Then OldCalibNumber = 0
             CalibrationChannel = 3
             Calibration_Setup.Show()
             RunCalib3.Enabled = False
@@ -702,7 +702,7 @@ Partial Public Class PRIRALOR3
         ' Resume state of the gree Light
         StatusLabel.Image = My.Resources.OK
         ' Initialised the number of data poits saving in the files of data
-        OldcalibNumnber = 0
+        OldCalibNumber = 0
         ' Initialised the number of channels where Calibration error
         Erros_Broad.Text = ""
     End Sub
@@ -795,7 +795,7 @@ Partial Public Class PRIRALOR3
         SaveSetting("MyApp", "Main", "File4", File4)
         ' Reset the number of data points persaving for the Datafile 4 
         If CalibrationChannel = 4 Then
-            OldcalibNumnber = 0
+            OldCalibNumber = 0
         End If
 
         ' Allow to run ?
@@ -816,7 +816,7 @@ Partial Public Class PRIRALOR3
 
 
         If CalibRun = False Then
-            If CalibrationChannel <> 4 Then OldcalibNumnber = 0
+            If CalibrationChannel <> 4 Then OldCalibNumber = 0
 
             CalibrationChannel = 4
             Calibration_Setup.Show()

@@ -280,7 +280,7 @@ Partial Public Class PRIRALOR3
             RunCalib4.Image = My.Resources.Start
         End If
         ' The current calibration number is stored before Settings_Calib runs.
-        OldcalibNumnber = Current_Calib_Number
+        OldCalibNumber = Current_Calib_Number
         Settings_Calib()
         Exit Sub
 10:

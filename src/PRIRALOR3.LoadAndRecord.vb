@@ -181,7 +181,7 @@ Partial Public Class PRIRALOR3
           ' Runtime flags are reset on every start, so no channel or calibration resumes on its
           ' own.
           Settings.CalibRun = False
-          Settings.OldcalibNumnber = 0
+          Settings.OldCalibNumber = 0
 
           Settings.Time1 = 0
           Settings.Time2 = 0
@@ -473,7 +473,7 @@ Partial Public Class PRIRALOR3
           ConfigToolStripMenuItem.Enabled = True
           StatusLabel.Image = My.Resources.OK
           ' Calibration numbering restarts for the next run.
-          Settings.OldcalibNumnber = 0  '''start over
+          Settings.OldCalibNumber = 0  '''start over
           Erros_Broad.Text = ""
 
      End Sub

@@ -127,12 +127,12 @@ Module SaveModule
 
         ' Pads the run number to three digits: data.txt with run 3 gives data.003, with run 12
         ' gives data.012.
-        If Settings.Current_Calib_Number + Settings.OldcalibNumnber > 99 Then
-            File = FILEA(0) & "." & Settings.Current_Calib_Number + Settings.OldcalibNumnber
-        ElseIf Settings.Current_Calib_Number + Settings.OldcalibNumnber > 9 Then
-            File = FILEA(0) & ".0" & Settings.Current_Calib_Number + Settings.OldcalibNumnber
+        If Settings.Current_Calib_Number + Settings.OldCalibNumber > 99 Then
+            File = FILEA(0) & "." & Settings.Current_Calib_Number + Settings.OldCalibNumber
+        ElseIf Settings.Current_Calib_Number + Settings.OldCalibNumber > 9 Then
+            File = FILEA(0) & ".0" & Settings.Current_Calib_Number + Settings.OldCalibNumber
         Else
-            File = FILEA(0) & ".00" & Settings.Current_Calib_Number + Settings.OldcalibNumnber
+            File = FILEA(0) & ".00" & Settings.Current_Calib_Number + Settings.OldCalibNumber
         End If
         Dim file_out As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(File, False)
         file_out.WriteLine("sep=;")

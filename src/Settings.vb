@@ -115,7 +115,7 @@ Module Settings
     Public Adds As Integer
 
 
-    Public OldcalibNumnber As Integer
+    Public OldCalibNumber As Integer
     Public Calib_State As Short
 
 

@@ -141,7 +141,7 @@ Public Class CalibrationTests
         Settings.File2 = data
         Settings.CalibrationChannel = 2
         Settings.Current_Calib_Number = 3
-        Settings.OldcalibNumnber = 9
+        Settings.OldCalibNumber = 9
         Settings.PointCal = 1
         Settings.TimeCalib(1) = 4
         Settings.VoltCalib(1) = 2
