@@ -255,7 +255,7 @@ Partial Public Class PRIRALOR3
         ' Initialised the number of data poits saving in the files of data
         OldCalibNumber = 0
         ' Initialised the number of channels where Calibration error
-        Erros_Broad.Text = ""
+        Errors_Broad.Text = ""
 
     End Sub
 
@@ -482,7 +482,7 @@ Partial Public Class PRIRALOR3
         ' Initialised the number of data poits saving in the files of data
         OldCalibNumber = 0
         ' Initialised the number of channels where Calibration error
-        Erros_Broad.Text = ""
+        Errors_Broad.Text = ""
     End Sub
 
     ''' <summary>
@@ -704,7 +704,7 @@ Partial Public Class PRIRALOR3
         ' Initialised the number of data poits saving in the files of data
         OldCalibNumber = 0
         ' Initialised the number of channels where Calibration error
-        Erros_Broad.Text = ""
+        Errors_Broad.Text = ""
     End Sub
 
     ''' <summary>

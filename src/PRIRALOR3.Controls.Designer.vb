@@ -62,6 +62,6 @@ Partial Class PRIRALOR3
     Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents StatusLabel As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents Erros_Broad As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Errors_Broad As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents CloseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 End Class

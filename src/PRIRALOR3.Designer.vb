@@ -139,7 +139,7 @@ Partial Class PRIRALOR3
         Me.ToolStripStatusLabel10 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.ToolStripStatusLabel2 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.StatusLabel = New System.Windows.Forms.ToolStripStatusLabel()
-        Me.Erros_Broad = New System.Windows.Forms.ToolStripStatusLabel()
+        Me.Errors_Broad = New System.Windows.Forms.ToolStripStatusLabel()
         Me.DataCollectTimer = New System.Windows.Forms.Timer(Me.components)
         Me.Calib_Timer = New System.Windows.Forms.Timer(Me.components)
         Me.TimerTit = New System.Windows.Forms.Timer(Me.components)
@@ -629,7 +629,7 @@ Partial Class PRIRALOR3
         '
         'StatusStrip1
         '
-        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1, Me.xval, Me.ToolStripStatusLabel3, Me.yval, Me.ToolStripStatusLabel5, Me.ToolStripStatusLabel7, Me.ToolStripStatusLabel8, Me.ToolStripStatusLabel9, Me.ToolStripStatusLabel10, Me.ToolStripStatusLabel2, Me.StatusLabel, Me.Erros_Broad})
+        Me.StatusStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel1, Me.xval, Me.ToolStripStatusLabel3, Me.yval, Me.ToolStripStatusLabel5, Me.ToolStripStatusLabel7, Me.ToolStripStatusLabel8, Me.ToolStripStatusLabel9, Me.ToolStripStatusLabel10, Me.ToolStripStatusLabel2, Me.StatusLabel, Me.Errors_Broad})
         '
         'ToolStripStatusLabel1
         '

@@ -474,7 +474,7 @@ Partial Public Class PRIRALOR3
           StatusLabel.Image = My.Resources.OK
           ' Calibration numbering restarts for the next run.
           Settings.OldCalibNumber = 0  '''start over
-          Erros_Broad.Text = ""
+          Errors_Broad.Text = ""
 
      End Sub
 

@@ -235,7 +235,7 @@ Module Settings
 
         With PRIRALOR3
             .StatusLabel.Image = My.Resources._ERROR
-            .Erros_Broad.Text = message
+            .Errors_Broad.Text = message
             ' A read error is logged to every channel whose flag is set, each stamped with that
             ' channel's own time.
             If Erro = 2 Then

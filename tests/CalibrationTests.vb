@@ -65,7 +65,7 @@ Public Class CalibrationTests
         Calibration.Start.PerformClick()
         GetType(PRIRALOR3).GetField("Power", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Main).IO.Close()
         Main.RunCalib1.PerformClick()
-        Assert.StartsWith("ERROR 04", Main.Erros_Broad.Text)
+        Assert.StartsWith("ERROR 04", Main.Errors_Broad.Text)
         Assert.False(Main.Calib_Timer.Enabled)
         Assert.False(Settings.CalibRun)
     End Sub
@@ -91,7 +91,7 @@ Public Class CalibrationTests
         Instrument(7, "*IDN?=Maker,34401A,0,1")
         Calibration.Start.PerformClick()
         Second()
-        Assert.StartsWith("ERROR 04", Main.Erros_Broad.Text)
+        Assert.StartsWith("ERROR 04", Main.Errors_Broad.Text)
         Instrument(7, "READ?=1.0")
         Main.Init_Calib()
         Second()

@@ -62,7 +62,7 @@ Public Class ChannelTests
         Main.Start_Communications()
         Record("run1.cbc")
         Tick(Main.DataCollectTimer)
-        Assert.StartsWith("ERROR 02", Main.Erros_Broad.Text)
+        Assert.StartsWith("ERROR 02", Main.Errors_Broad.Text)
         Assert.EndsWith("s : ERROR 02: Problem reading data", Main.Events_1.Items(3))
     End Sub
 

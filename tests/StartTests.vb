@@ -5,7 +5,7 @@ Public Class StartTests
         Assert.Equal({"Flow Cell", "TAM 1", "TAM 2", "TAM 4"}, Main.TabControl.TabPages.Cast(Of TabPage).Select(Function(p) p.Text))
         Assert.Equal("2", Setup.ComboBox1.Text)
         Assert.Equal(1500, ZENLALIA.Settings.Volt)
-        Assert.Equal("", Main.Erros_Broad.Text)
+        Assert.Equal("", Main.Errors_Broad.Text)
         Assert.StartsWith("*RST", Sent(10))
         Assert.StartsWith("*RST", Sent(20))
     End Sub
@@ -13,7 +13,7 @@ Public Class StartTests
     <Fact>
     Public Sub MissingMultimeterShowsError01()
         Start(instruments:=False)
-        Assert.StartsWith("ERROR 01", Main.Erros_Broad.Text)
+        Assert.StartsWith("ERROR 01", Main.Errors_Broad.Text)
     End Sub
 
     <Fact>
