@@ -1,4 +1,4 @@
-Module Comunications
+Module Communications
 
   'aqui solo simulo los datos de una senal 
 
