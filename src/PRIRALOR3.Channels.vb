@@ -57,16 +57,16 @@ Partial Public Class PRIRALOR3
     Private Sub SelectFile1_Click(sender As Object, e As EventArgs) Handles SelectFile1.Click
 
 
-        Dim SplitFile As String, Folder As String, Jj As Integer
-        Dim Mystr() As String
+        Dim ChosenFile As String, Folder As String, Jj As Integer
+        Dim PathParts() As String
         Dim Replace As MsgBoxResult
         ' Folder is the current path minus its last part, so "C:\data\run.cbc" gives "C:\data\". A
         ' path with no "\" gives an empty Folder, and the dialog then uses its default directory.
-        Mystr = Split(File1, "\")
+        PathParts = Split(File1, "\")
 
         Folder = ""
-        For Jj = 0 To UBound(Mystr) - 1
-            Folder = Folder & Mystr(Jj) & "\"
+        For Jj = 0 To UBound(PathParts) - 1
+            Folder = Folder & PathParts(Jj) & "\"
         Next
 
         ' Repeats until the chosen name differs from the other three channels' files. The check is
@@ -83,19 +83,19 @@ Partial Public Class PRIRALOR3
                 .ShowDialog()
 
             End With
-            SplitFile = SaveFile1.FileName
+            ChosenFile = SaveFile1.FileName
             Replace = DialogResult
 
             If Replace = MsgBoxResult.No Then Exit Sub
             If Replace = MsgBoxResult.Cancel Then Exit Sub
             ' FileName is cleared before ShowDialog, so an empty value means nothing was picked on
             ' this pass and an earlier pick cannot carry over.
-            If SplitFile = "" Then Exit Sub
+            If ChosenFile = "" Then Exit Sub
 
-            If SplitFile = File2 Or SplitFile = File3 Or SplitFile = File4 Then
+            If ChosenFile = File2 Or ChosenFile = File3 Or ChosenFile = File4 Then
                 MsgBox("Selected file name already in use!", MsgBoxStyle.Critical)
             Else
-                File1 = SplitFile
+                File1 = ChosenFile
                 Exit Do
             End If
 
@@ -315,14 +315,14 @@ Partial Public Class PRIRALOR3
     ''' </summary>
     Private Sub SelectFile2_Click(sender As Object, e As EventArgs) Handles SelectFile2.Click
         ' Open a new Save file. Get a file name without change the existing file name
-        Dim SplitFile As String, Folder As String, Jj As Integer
-        Dim Mystr() As String
+        Dim ChosenFile As String, Folder As String, Jj As Integer
+        Dim PathParts() As String
         Dim Replace As MsgBoxResult
-        Mystr = Split(File2, "\")
+        PathParts = Split(File2, "\")
 
         Folder = ""
-        For Jj = 0 To UBound(Mystr) - 1
-            Folder = Folder & Mystr(Jj) & "\"
+        For Jj = 0 To UBound(PathParts) - 1
+            Folder = Folder & PathParts(Jj) & "\"
         Next
 
         Do
@@ -334,17 +334,17 @@ Partial Public Class PRIRALOR3
                 .ShowDialog()
 
             End With
-            SplitFile = SaveFile1.FileName
+            ChosenFile = SaveFile1.FileName
             Replace = DialogResult
 
             If Replace = MsgBoxResult.No Then Exit Sub
             If Replace = MsgBoxResult.Cancel Then Exit Sub
-            If SplitFile = "" Then Exit Sub
+            If ChosenFile = "" Then Exit Sub
 
-            If SplitFile = File1 Or SplitFile = File3 Or SplitFile = File4 Then
+            If ChosenFile = File1 Or ChosenFile = File3 Or ChosenFile = File4 Then
                 MsgBox("Selected file name already in use!", MsgBoxStyle.Critical)
             Else
-                File2 = SplitFile
+                File2 = ChosenFile
                 Exit Do
             End If
         Loop
@@ -535,14 +535,14 @@ Partial Public Class PRIRALOR3
     ''' </summary>
     Private Sub SelectFile3_Click(sender As Object, e As EventArgs) Handles SelectFile3.Click
         ' Open a new Save file. Get a file name without change the existing file name
-        Dim SplitFile As String, Folder As String, Jj As Integer
-        Dim Mystr() As String
+        Dim ChosenFile As String, Folder As String, Jj As Integer
+        Dim PathParts() As String
         Dim Replace As MsgBoxResult
-        Mystr = Split(File3, "\")
+        PathParts = Split(File3, "\")
 
         Folder = ""
-        For Jj = 0 To UBound(Mystr) - 1
-            Folder = Folder & Mystr(Jj) & "\"
+        For Jj = 0 To UBound(PathParts) - 1
+            Folder = Folder & PathParts(Jj) & "\"
         Next
 
         Do
@@ -554,17 +554,17 @@ Partial Public Class PRIRALOR3
                 .ShowDialog()
 
             End With
-            SplitFile = SaveFile1.FileName
+            ChosenFile = SaveFile1.FileName
             Replace = DialogResult
 
             If Replace = MsgBoxResult.No Then Exit Sub
             If Replace = MsgBoxResult.Cancel Then Exit Sub
-            If SplitFile = "" Then Exit Sub
+            If ChosenFile = "" Then Exit Sub
 
-            If SplitFile = File1 Or SplitFile = File2 Or SplitFile = File4 Then
+            If ChosenFile = File1 Or ChosenFile = File2 Or ChosenFile = File4 Then
                 MsgBox("Selected file name already in use!", MsgBoxStyle.Critical)
             Else
-                File3 = SplitFile
+                File3 = ChosenFile
                 Exit Do
             End If
         Loop
@@ -756,14 +756,14 @@ Partial Public Class PRIRALOR3
     ''' </summary>
     Private Sub SelectFile4_Click(sender As Object, e As EventArgs) Handles SelectFile4.Click
         ' Open a new Save file. Get a file name without change the existing file name
-        Dim SplitFile As String, Folder As String, Jj As Integer
-        Dim Mystr() As String
+        Dim ChosenFile As String, Folder As String, Jj As Integer
+        Dim PathParts() As String
         Dim Replace As MsgBoxResult
-        Mystr = Split(File4, "\")
+        PathParts = Split(File4, "\")
 
         Folder = ""
-        For Jj = 0 To UBound(Mystr) - 1
-            Folder = Folder & Mystr(Jj) & "\"
+        For Jj = 0 To UBound(PathParts) - 1
+            Folder = Folder & PathParts(Jj) & "\"
         Next
 
 
@@ -776,17 +776,17 @@ Partial Public Class PRIRALOR3
                 .ShowDialog()
 
             End With
-            SplitFile = SaveFile1.FileName
+            ChosenFile = SaveFile1.FileName
             Replace = DialogResult
 
             If Replace = MsgBoxResult.No Then Exit Sub
             If Replace = MsgBoxResult.Cancel Then Exit Sub
-            If SplitFile = "" Then Exit Sub
+            If ChosenFile = "" Then Exit Sub
 
-            If SplitFile = File1 Or SplitFile = File2 Or SplitFile = File3 Then
+            If ChosenFile = File1 Or ChosenFile = File2 Or ChosenFile = File3 Then
                 MsgBox("Selected file name already in use!", MsgBoxStyle.Critical)
             Else
-                File4 = SplitFile
+                File4 = ChosenFile
                 Exit Do
             End If
         Loop
