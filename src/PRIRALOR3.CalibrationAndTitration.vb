@@ -49,15 +49,12 @@ Partial Public Class PRIRALOR3
 
 
                 'Generate a random voltage from Volt_i to Volt and send it to the power supply.
-                Dim voltRange As Double = CShort(Volt - Volt_i)
                 ' The bounds are divided by 1000 to get volts. A value of 1500 from GetRandom
                 ' sends VOLT 1.5.
                 Dim calibVolt As Double = GetRandom(Volt_i, Volt) / 1000
 
                 'Send voltage 
-                Dim V As String
-                V = "VOLT " & calibVolt
-                Power.WriteString(V)
+                Power.WriteString("VOLT " & calibVolt)
 
                 Power.WriteString("OUTPUT ON")
 

@@ -276,16 +276,13 @@ Partial Public Class PRIRALOR3
      Public Sub PRIRALOR3_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
           ''' Some security information
           Dim Value As MsgBoxResult
-          Dim Value1 As Double
 
           ' With no channel recording the form closes without a prompt or a save.
           If Not Settings.Flag_1 And Not Settings.Flag_2 And Not Settings.Flag_3 And Not Settings.Flag_4 Then
                Exit Sub
           Else
                Value = MsgBox("Experiment still running. Do you really want to quit?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo)
-               ' The dialog result is converted to a number for comparison with No.
-               Value1 = Val(Value)
-               If Int(Value1) = MsgBoxResult.No Then
+               If Value = MsgBoxResult.No Then
                     ' Cancelling keeps the form open and saves nothing.
                     e.Cancel = True
                Else
