@@ -77,7 +77,7 @@ Public Class Calibration_Setup
         ' Keeps the tick at least one second; any Main below 150 minutes lands here.
         If Period = 0 Then Period = 1
 
-        PRIRALOR3.Calib_Timer.Interval = Int(Period * 1000)
+        PRIRALOR3.Calib_Timer.Interval = Period * 1000
 
         PRIRALOR3.ToolStripStatusLabel7.Visible = True
         PRIRALOR3.ToolStripStatusLabel8.Visible = True

@@ -121,18 +121,18 @@ Module SaveModule
         Else
             File = Settings.File4
         End If
-        ' FILEA(0) is the path without the file name's extension.
-        Dim FILEA() As String = {Path.ChangeExtension(File, Nothing)}
+        ' FILEA is the path without the file name's extension.
+        Dim FILEA As String = Path.ChangeExtension(File, Nothing)
 
 
         ' Pads the run number to three digits: data.txt with run 3 gives data.003, with run 12
         ' gives data.012.
         If Settings.Current_Calib_Number + Settings.OldCalibNumber > 99 Then
-            File = FILEA(0) & "." & Settings.Current_Calib_Number + Settings.OldCalibNumber
+            File = FILEA & "." & Settings.Current_Calib_Number + Settings.OldCalibNumber
         ElseIf Settings.Current_Calib_Number + Settings.OldCalibNumber > 9 Then
-            File = FILEA(0) & ".0" & Settings.Current_Calib_Number + Settings.OldCalibNumber
+            File = FILEA & ".0" & Settings.Current_Calib_Number + Settings.OldCalibNumber
         Else
-            File = FILEA(0) & ".00" & Settings.Current_Calib_Number + Settings.OldCalibNumber
+            File = FILEA & ".00" & Settings.Current_Calib_Number + Settings.OldCalibNumber
         End If
         Dim file_out As StreamWriter = My.Computer.FileSystem.OpenTextFileWriter(File, False)
         file_out.WriteLine("sep=;")
