@@ -39,37 +39,37 @@ Partial Public Class PRIRALOR3
                .COM2.Text = Int(GetSetting("MyApp", "SETUP", "COM2", "20"))
                .COM3.Text = Int(GetSetting("MyApp", "SETUP", "COM3", "20"))
                .COM4.Text = Int(GetSetting("MyApp", "SETUP", "COM4", "10"))
-               .Ch1.Text = GetSetting("MyApp", "SETUP", "CHAN1", "Ch1").ToString
-               .Ch2.Text = GetSetting("MyApp", "SETUP", "CHAN2", "Ch2").ToString
-               .Ch3.Text = GetSetting("MyApp", "SETUP", "CHAN3", "Ch3").ToString
-               .Ch4.Text = GetSetting("MyApp", "SETUP", "CHAN4", "Ch4").ToString
-               .ChLabel1.Text = GetSetting("MyApp", "SETUP", "LABL1", "Flow Cell").ToString
+               .Ch1.Text = GetSetting("MyApp", "SETUP", "CHAN1", "Ch1")
+               .Ch2.Text = GetSetting("MyApp", "SETUP", "CHAN2", "Ch2")
+               .Ch3.Text = GetSetting("MyApp", "SETUP", "CHAN3", "Ch3")
+               .Ch4.Text = GetSetting("MyApp", "SETUP", "CHAN4", "Ch4")
+               .ChLabel1.Text = GetSetting("MyApp", "SETUP", "LABL1", "Flow Cell")
                .ChLabel1.Refresh()
                Settings.Label_1 = .ChLabel1.Text
-               .ChLabel2.Text = GetSetting("MyApp", "SETUP", "LABL2", "TAM 1").ToString
+               .ChLabel2.Text = GetSetting("MyApp", "SETUP", "LABL2", "TAM 1")
                .ChLabel2.Refresh()
                Settings.Label_2 = .ChLabel2.Text
-               .ChLabel3.Text = GetSetting("MyApp", "SETUP", "LABL3", "TAM 2").ToString
+               .ChLabel3.Text = GetSetting("MyApp", "SETUP", "LABL3", "TAM 2")
                .ChLabel3.Refresh()
                Settings.Label_3 = .ChLabel3.Text
-               .ChLabel4.Text = GetSetting("MyApp", "SETUP", "LABL4", "TAM 4").ToString
+               .ChLabel4.Text = GetSetting("MyApp", "SETUP", "LABL4", "TAM 4")
                .ChLabel4.Refresh()
                Settings.Label_4 = .ChLabel4.Text
 
                ' Tab pages 0 to 3 map to channels 1 to 4, so four tab pages must exist.
-               COMM_1_Label.Text = Settings.Label_1.ToString
-               TabControl.TabPages(0).Text = Settings.Label_1.ToString
-               COMM_2_Label.Text = Settings.Label_2.ToString
-               TabControl.TabPages(1).Text = Settings.Label_2.ToString
-               COMM_3_Label.Text = Settings.Label_3.ToString
-               TabControl.TabPages(2).Text = Settings.Label_3.ToString
-               COMM_4_Label.Text = Settings.Label_4.ToString
-               TabControl.TabPages(3).Text = Settings.Label_4.ToString
+               COMM_1_Label.Text = Settings.Label_1
+               TabControl.TabPages(0).Text = Settings.Label_1
+               COMM_2_Label.Text = Settings.Label_2
+               TabControl.TabPages(1).Text = Settings.Label_2
+               COMM_3_Label.Text = Settings.Label_3
+               TabControl.TabPages(2).Text = Settings.Label_3
+               COMM_4_Label.Text = Settings.Label_4
+               TabControl.TabPages(3).Text = Settings.Label_4
 
-               .Endo1.Text = GetSetting("MyApp", "SETUP", "ENDO1", "YES").ToString
-               .Endo2.Text = GetSetting("MyApp", "SETUP", "ENDO2", "YES").ToString
-               .Endo3.Text = GetSetting("MyApp", "SETUP", "ENDO3", "YES").ToString
-               .Endo4.Text = GetSetting("MyApp", "SETUP", "ENDO4", "YES").ToString
+               .Endo1.Text = GetSetting("MyApp", "SETUP", "ENDO1", "YES")
+               .Endo2.Text = GetSetting("MyApp", "SETUP", "ENDO2", "YES")
+               .Endo3.Text = GetSetting("MyApp", "SETUP", "ENDO3", "YES")
+               .Endo4.Text = GetSetting("MyApp", "SETUP", "ENDO4", "YES")
                ' GetSetting returns a string, which is converted to Boolean. Only values such as
                ' "true" or "false" convert, and anything else throws.
                .Calib1.Checked = GetSetting("MyApp", "SETUP", "CALIB1", "true")
@@ -119,18 +119,18 @@ Partial Public Class PRIRALOR3
                Settings.COMM2 = Int(GetSetting("MyApp", "SETUP", "COM2", "20"))
                Settings.COMM3 = Int(GetSetting("MyApp", "SETUP", "COM3", "20"))
                Settings.COMM4 = Int(GetSetting("MyApp", "SETUP", "COM4", "10"))
-               Settings.CHAN1 = GetSetting("MyApp", "SETUP", "CHAN1", "Ch1").ToString
-               Settings.CHAN2 = GetSetting("MyApp", "SETUP", "CHAN2", "Ch2").ToString
-               Settings.CHAN3 = GetSetting("MyApp", "SETUP", "CHAN3", "Ch3").ToString
-               Settings.CHAN4 = GetSetting("MyApp", "SETUP", "CHAN4", "Ch4").ToString
-               Settings.Label_1 = GetSetting("MyApp", "SETUP", "LABL1", "Flow Cell").ToString
-               Settings.Label_2 = GetSetting("MyApp", "SETUP", "LABL2", "TAM 1").ToString
-               Settings.Label_3 = GetSetting("MyApp", "SETUP", "LABL3", "TAM 2").ToString
-               Settings.Label_4 = GetSetting("MyApp", "SETUP", "LABL4", "TAM 4").ToString
-               Settings.ENDO_1 = GetSetting("MyApp", "SETUP", "ENDO1", "YES").ToString
-               Settings.ENDO_2 = GetSetting("MyApp", "SETUP", "ENDO2", "YES").ToString
-               Settings.ENDO_3 = GetSetting("MyApp", "SETUP", "ENDO3", "YES").ToString
-               Settings.ENDO_4 = GetSetting("MyApp", "SETUP", "ENDO4", "YES").ToString
+               Settings.CHAN1 = GetSetting("MyApp", "SETUP", "CHAN1", "Ch1")
+               Settings.CHAN2 = GetSetting("MyApp", "SETUP", "CHAN2", "Ch2")
+               Settings.CHAN3 = GetSetting("MyApp", "SETUP", "CHAN3", "Ch3")
+               Settings.CHAN4 = GetSetting("MyApp", "SETUP", "CHAN4", "Ch4")
+               Settings.Label_1 = GetSetting("MyApp", "SETUP", "LABL1", "Flow Cell")
+               Settings.Label_2 = GetSetting("MyApp", "SETUP", "LABL2", "TAM 1")
+               Settings.Label_3 = GetSetting("MyApp", "SETUP", "LABL3", "TAM 2")
+               Settings.Label_4 = GetSetting("MyApp", "SETUP", "LABL4", "TAM 4")
+               Settings.ENDO_1 = GetSetting("MyApp", "SETUP", "ENDO1", "YES")
+               Settings.ENDO_2 = GetSetting("MyApp", "SETUP", "ENDO2", "YES")
+               Settings.ENDO_3 = GetSetting("MyApp", "SETUP", "ENDO3", "YES")
+               Settings.ENDO_4 = GetSetting("MyApp", "SETUP", "ENDO4", "YES")
                Settings.CALIB_1 = GetSetting("MyApp", "SETUP", "CALIB1", "true")
                Settings.CALIB_2 = GetSetting("MyApp", "SETUP", "CALIB2", "false")
                Settings.CALIB_3 = GetSetting("MyApp", "SETUP", "CALIB3", "true")

@@ -83,14 +83,14 @@ Public Class Setup
         ' the box is toggled.
         SaveSetting("MyApp", "SETUP", "TRIT", CheckTRIT.Checked)
 
-        PRIRALOR3.COMM_1_Label.Text = Label_1.ToString
-        PRIRALOR3.TabControl.TabPages(0).Text = Label_1.ToString
-        PRIRALOR3.COMM_2_Label.Text = Label_2.ToString
-        PRIRALOR3.TabControl.TabPages(1).Text = Label_2.ToString
-        PRIRALOR3.COMM_3_Label.Text = Label_3.ToString
-        PRIRALOR3.TabControl.TabPages(2).Text = Label_3.ToString
-        PRIRALOR3.COMM_4_Label.Text = Label_4.ToString
-        PRIRALOR3.TabControl.TabPages(3).Text = Label_4.ToString
+        PRIRALOR3.COMM_1_Label.Text = Label_1
+        PRIRALOR3.TabControl.TabPages(0).Text = Label_1
+        PRIRALOR3.COMM_2_Label.Text = Label_2
+        PRIRALOR3.TabControl.TabPages(1).Text = Label_2
+        PRIRALOR3.COMM_3_Label.Text = Label_3
+        PRIRALOR3.TabControl.TabPages(2).Text = Label_3
+        PRIRALOR3.COMM_4_Label.Text = Label_4
+        PRIRALOR3.TabControl.TabPages(3).Text = Label_4
         ' TABs_Control reads Ch1Use to Ch4Use, so it must run after they are assigned above.
         TABs_Control ' this enables or disables tabs depending on which channels are used
 
@@ -128,20 +128,20 @@ Public Class Setup
         COM3.Text = Int(GetSetting("MyApp", "SETUP", "COM3", "20"))
         COM4.Text = Int(GetSetting("MyApp", "SETUP", "COM4", "10"))
 
-        Ch1.Text = GetSetting("MyApp", "SETUP", "CHAN1", "Ch1").ToString
-        Ch2.Text = GetSetting("MyApp", "SETUP", "CHAN2", "Ch2").ToString
-        Ch3.Text = GetSetting("MyApp", "SETUP", "CHAN3", "Ch3").ToString
-        Ch4.Text = GetSetting("MyApp", "SETUP", "CHAN4", "Ch4").ToString
+        Ch1.Text = GetSetting("MyApp", "SETUP", "CHAN1", "Ch1")
+        Ch2.Text = GetSetting("MyApp", "SETUP", "CHAN2", "Ch2")
+        Ch3.Text = GetSetting("MyApp", "SETUP", "CHAN3", "Ch3")
+        Ch4.Text = GetSetting("MyApp", "SETUP", "CHAN4", "Ch4")
 
-        ChLabel1.Text = GetSetting("MyApp", "SETUP", "LABL1", "Flow Cell").ToString
-        ChLabel2.Text = GetSetting("MyApp", "SETUP", "LABL2", "TAM 1").ToString
-        ChLabel3.Text = GetSetting("MyApp", "SETUP", "LABL3", "TAM 2").ToString
-        ChLabel4.Text = GetSetting("MyApp", "SETUP", "LABL4", "TAM 4").ToString
+        ChLabel1.Text = GetSetting("MyApp", "SETUP", "LABL1", "Flow Cell")
+        ChLabel2.Text = GetSetting("MyApp", "SETUP", "LABL2", "TAM 1")
+        ChLabel3.Text = GetSetting("MyApp", "SETUP", "LABL3", "TAM 2")
+        ChLabel4.Text = GetSetting("MyApp", "SETUP", "LABL4", "TAM 4")
 
-        Endo1.Text = GetSetting("MyApp", "SETUP", "ENDO1", "YES").ToString
-        Endo2.Text = GetSetting("MyApp", "SETUP", "ENDO2", "YES").ToString
-        Endo3.Text = GetSetting("MyApp", "SETUP", "ENDO3", "YES").ToString
-        Endo4.Text = GetSetting("MyApp", "SETUP", "ENDO4", "YES").ToString
+        Endo1.Text = GetSetting("MyApp", "SETUP", "ENDO1", "YES")
+        Endo2.Text = GetSetting("MyApp", "SETUP", "ENDO2", "YES")
+        Endo3.Text = GetSetting("MyApp", "SETUP", "ENDO3", "YES")
+        Endo4.Text = GetSetting("MyApp", "SETUP", "ENDO4", "YES")
 
         ' SaveSetting stores a Boolean as "True" or "False", which converts back to Checked.
         Calib1.Checked = GetSetting("MyApp", "SETUP", "CALIB1", "true")
