@@ -269,7 +269,7 @@ Partial Public Class PRIRALOR3
         ' Add the value of Event_2.Text to the Events list
         If Event_2.Text = "" Then Exit Sub
         EventCount_2 = EventCount_2 + 1
-        Events_2.Items.Add(EventCount_2 & ":  TIME = " & CStr(Time2) & "s: " & Event_2.Text)
+        Events_2.Items.Add(EventCount_2 & ":  TIME = " & Time2 & "s: " & Event_2.Text)
         Events_2.SelectedIndex = Events_2.Items.Count - 1
         Event_2.Text = ""
 
@@ -493,7 +493,7 @@ Partial Public Class PRIRALOR3
         ' Add the value of Event_3.Text to the Events list
         If Event_3.Text = "" Then Exit Sub
         EventCount_3 = EventCount_3 + 1
-        Events_3.Items.Add(EventCount_3 & ":  TIME = " & CStr(Time3) & "s: " & Event_3.Text)
+        Events_3.Items.Add(EventCount_3 & ":  TIME = " & Time3 & "s: " & Event_3.Text)
         Events_3.SelectedIndex = Events_3.Items.Count - 1
         Event_3.Text = ""
 
@@ -714,7 +714,7 @@ Partial Public Class PRIRALOR3
         ' Add the value of Event_4.Text to the Events list
         If Event_4.Text = "" Then Exit Sub
         EventCount_4 = EventCount_4 + 1
-        Events_4.Items.Add(EventCount_4 & ":  TIME = " & CStr(Time4) & "s: " & Event_4.Text)
+        Events_4.Items.Add(EventCount_4 & ":  TIME = " & Time4 & "s: " & Event_4.Text)
         Events_4.SelectedIndex = Events_4.Items.Count - 1
         Event_4.Text = ""
 

@@ -411,7 +411,7 @@ Partial Public Class PRIRALOR3
           Appen_1.Enabled = True
           Event_1.Enabled = True
           Settings.EventCount_1 = Settings.EventCount_1 + 1
-          Events_1.Items.Add(CStr(Settings.EventCount_1) & ":  RECORD START: " & DateString & " ; " & CStr(TimeOfDay))
+          Events_1.Items.Add(Settings.EventCount_1 & ":  RECORD START: " & DateString & " ; " & TimeOfDay)
           Events_1.SelectedIndex = Events_1.Items.Count - 1
           ' A single timer serves all four channels. Enabling it again while it is already running
           ' has no effect.
@@ -439,7 +439,7 @@ Partial Public Class PRIRALOR3
           RunCalib1.Enabled = False
           Light1.Image = My.Resources.botton_old
           Settings.EventCount_1 = Settings.EventCount_1 + 1
-          Events_1.Items.Add(CStr(Settings.EventCount_1) & ":  RECORD STOP: " & DateString & " ; " & CStr(TimeOfDay))
+          Events_1.Items.Add(Settings.EventCount_1 & ":  RECORD STOP: " & DateString & " ; " & TimeOfDay)
           Events_1.SelectedIndex = Events_1.Items.Count - 1
           Appen_1.Enabled = False
           Event_1.Enabled = False
@@ -482,7 +482,7 @@ Partial Public Class PRIRALOR3
           End If
           Settings.EventCount_1 = Settings.EventCount_1 + 1
           ' The event is stamped with the channel time in seconds.
-          Events_1.Items.Add(CStr(Settings.EventCount_1) & ":  TIME = " & CStr(Settings.Time1) & "s: " & Event_1.Text)
+          Events_1.Items.Add(Settings.EventCount_1 & ":  TIME = " & Settings.Time1 & "s: " & Event_1.Text)
           Events_1.SelectedIndex = Events_1.Items.Count - 1
           Event_1.Text = ""
      End Sub
